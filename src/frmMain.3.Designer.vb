@@ -1,0 +1,54 @@
+Partial Public Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtLimitBacklinksSuggestions As System.Windows.Forms.TextBox
+    Friend WithEvents lblLimitBacklinksSuggestions As System.Windows.Forms.Label
+    Friend WithEvents cmdBacklinksSuggestions As System.Windows.Forms.Button
+    Friend WithEvents lstBacklinksSuggestions As System.Windows.Forms.ListView
+    Friend WithEvents chGoogleBacklinkURL As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chGoogleBacklinkAnchorText As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chGoogleBacklinkAnchorURL As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chMSNBacklinkAddress As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chMSNBacklinkAnchorText As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chMSNBacklinkAnchorURL As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chYahooBacklinkAddress As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chYahooBacklinkAnchorText As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chYahooBacklinkAnchorURL As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chBacklinkAddressSuggest As System.Windows.Forms.ColumnHeader
+    Friend WithEvents pnlCompetitorsManager As System.Windows.Forms.Panel
+    Friend WithEvents tbCompetitorsManager As Dotnetrix.Controls.TabControlEX
+    Friend WithEvents tbpMyCompetitors As Dotnetrix.Controls.TabPageEX
+    Friend WithEvents tbpCompetitorKeywordOccurrence As Dotnetrix.Controls.TabPageEX
+    Friend WithEvents tbpCompetitorRank As Dotnetrix.Controls.TabPageEX
+    Friend WithEvents tbpCompetitorBacklinks As Dotnetrix.Controls.TabPageEX
+    Friend WithEvents lstRankComparison As TreeListView.TreeListView
+    Friend WithEvents txtCompetitorsRankDepth As System.Windows.Forms.TextBox
+    Friend WithEvents lblCompetitorsRankDepth As System.Windows.Forms.Label
+    Friend WithEvents cmdCompareRank As System.Windows.Forms.Button
+    Friend WithEvents lstKeywordOccurrenceComparison As TreeListView.TreeListView
+    Friend WithEvents cmdCompareKeywordOccurrence As System.Windows.Forms.Button
+    Friend WithEvents cboOccurrenceCompareWith As System.Windows.Forms.ComboBox
+    Friend WithEvents cmdCompareBacklinks As System.Windows.Forms.Button
+    Friend WithEvents lstCompetitorBacklinks As System.Windows.Forms.ListView
+    Friend WithEvents chCompetitorURL As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chCompetitorGoogle As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chCompetitorYahoo As System.Windows.Forms.ColumnHeader
+    Friend WithEvents chCompetitorMSN As System.Windows.Forms.ColumnHeader
+    Friend WithEvents pnlRankManager As System.Windows.Forms.Panel
+    Friend WithEvents tbRankManager As Dotnetrix.Controls.TabControlEX
+    Friend WithEvents tbpGoogleRank As Dotnetrix.Controls.TabPageEX
+    Friend WithEvents txtGooglePageDepth As System.Windows.Forms.TextBox
+    Friend WithEvents lblGooglePageDepth As System.Windows.Forms.Label
+    Friend WithEvents cmdGoogleRank As System.Windows.Forms.Button
+    Friend WithEvents lstGoogleRank As System.Windows.Forms.ListView
+    Friend WithEvents tbpYahooRank As Dotnetrix.Controls.TabPageEX
+    Friend WithEvents txtYahooPageDepth As System.Windows.Forms.TextBox
+    Friend WithEvents lblYahooPageDepth As System.Windows.Forms.Label
+    Friend WithEvents cmdYahooRank As System.Windows.Forms.Button
+    Friend WithEvents lstYahooRank As System.Windows.Forms.ListView
+    Friend WithEvents tbpMSNRank As Dotnetrix.Controls.TabPageEX
+    Friend WithEvents txtMSNPageDepth As System.Windows.Forms.TextBox
+    Friend WithEvents lblMSNPageDepth As System.Windows.Forms.Label
+    Friend WithEvents cmdMSNRank As System.Windows.Forms.Button
+    Friend WithEvents lstMSNRank As System.Windows.Forms.ListView
+End Class
