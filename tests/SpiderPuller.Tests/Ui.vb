@@ -1,0 +1,88 @@
+Imports System.Threading
+
+''' <summary>
+''' Runs every test on one window thread, as the program runs, and answers the modal dialogs that
+''' the program opens (message boxes, the status dialog, the wizard, the save dialog) with the
+''' handlers a test queues, in the order the dialogs appear.
+''' </summary>
+Public Module Ui
+
+    Private m_Thread As Thread
+    Private m_Invoker As Control
+    Private m_Answers As New Queue(Of Func(Of Form, Boolean))
+    Private m_Handled As New List(Of Form)
+    Private WithEvents m_Watch As System.Windows.Forms.Timer
+    Public Messages As New List(Of String)
+
+    ''' <summary>Runs Body on the window thread and waits for it.</summary>
+    Public Sub Run(ByVal Body As Action)
+        If m_Thread Is Nothing Then
+            Dim Ready As New ManualResetEvent(False)
+            m_Thread = New Thread(Sub()
+                                      m_Invoker = New Control()
+                                      m_Invoker.CreateControl()
+                                      Dim Handle As IntPtr = m_Invoker.Handle
+                                      m_Watch = New System.Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
+                                      Ready.Set()
+                                      Application.Run()
+                                  End Sub)
+            m_Thread.SetApartmentState(ApartmentState.STA)
+            m_Thread.IsBackground = True
+            m_Thread.Start()
+            Ready.WaitOne()
+        End If
+        Dim Failure As Exception = Nothing
+        m_Invoker.Invoke(New MethodInvoker(Sub()
+                                               m_Answers.Clear()
+                                               Messages.Clear()
+                                               Try
+                                                   Body()
+                                               Catch ex As Exception
+                                                   Failure = ex
+                                               End Try
+                                               For Each Open As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                                   Open.Dispose()
+                                               Next
+                                           End Sub))
+        If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
+    End Sub
+
+    ''' <summary>Queues the handler of the next modal dialog; it returns True once it has answered.</summary>
+    Public Sub Answer(ByVal Handler As Func(Of Form, Boolean))
+        m_Answers.Enqueue(Handler)
+    End Sub
+
+    ''' <summary>Answers the next message box with Result, keeping its text in Messages.</summary>
+    Public Sub AnswerMessage(ByVal Result As DialogResult)
+        Answer(Function(f)
+                   Messages.Add(MessageText(f))
+                   f.DialogResult = Result
+                   Return True
+               End Function)
+    End Sub
+
+    Public Function MessageText(ByVal Box As Form) As String
+        Dim Field = Box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        Return If(Field Is Nothing, Box.Text, CStr(Field.GetValue(Box)))
+    End Function
+
+    ''' <summary>Pumps the window thread until Done holds, or fails after Seconds.</summary>
+    Public Sub Await(ByVal Done As Func(Of Boolean), Optional ByVal Seconds As Integer = 60)
+        Dim Limit As Date = Now.AddSeconds(Seconds)
+        Do Until Done()
+            If Now > Limit Then Throw New TimeoutException("Still waiting after " & Seconds & " s")
+            Application.DoEvents()
+            Thread.Sleep(20)
+        Loop
+    End Sub
+
+    Private Sub m_Watch_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles m_Watch.Tick
+        For Each Open As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not Open.Visible OrElse Not Open.Modal OrElse m_Handled.Contains(Open) Then Continue For
+            If m_Answers.Count = 0 Then Exit Sub
+            m_Handled.Add(Open)
+            m_Answers.Dequeue()(Open)
+        Next
+    End Sub
+
+End Module
