@@ -13,8 +13,10 @@ trap 'kill $stub' EXIT
 export http_proxy=http://127.0.0.1:$port PATH="$PWD/stubs:$PATH" MONO_IOMAP=all XDG_OPEN_LOG="$PWD/stubs/opened.log"
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 cd tests/SpiderPuller.Tests/bin/Debug/net48
+# The runner sits beside the tests, so Application.StartupPath (SEOProjects, Help) is this folder.
+cp "$(dirname "$runner")"/* .
 status=0
-xvfb-run -a -s "-screen 0 1280x1024x24" mono "$runner" SpiderPuller.Tests.dll -parallel none -noshadow -xml results.xml "$@" || status=$?
+xvfb-run -a -s "-screen 0 1280x1024x24" mono xunit.console.exe SpiderPuller.Tests.dll -parallel none -noshadow -xml results.xml "$@" || status=$?
 total=$(grep -o 'total="[0-9]*"' results.xml | head -1 | grep -o '[0-9]*')
 failed=$(grep -o 'failed="[0-9]*"' results.xml | head -1 | grep -o '[0-9]*')
 echo "$((total - failed)) passed, $failed failed"

@@ -20,8 +20,10 @@ Public Class CustomTip
 
     Public Sub CustomBalloon(ByVal tip As ToolTip, Optional ByVal style As Integer = 0)
         ' ToolTip exposes no window handle, so it is read from the non-public "window" field.
-        ' GetField returns Nothing when no such field exists.
-        Dim _window As NativeWindow = CType(GetType(ToolTip).GetField("window", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic).GetValue(tip), NativeWindow)
+        ' GetField returns Nothing when no such field exists (Mono's ToolTip), and the tip stays plain.
+        Dim WindowField As System.Reflection.FieldInfo = GetType(ToolTip).GetField("window", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
+        If WindowField Is Nothing Then Exit Sub
+        Dim _window As NativeWindow = CType(WindowField.GetValue(tip), NativeWindow)
         style = Win32.GetWindowLong(_window.Handle, Win32.GWL_STYLE)
         ' Xor toggles the border: it is removed if set and added if not.
         style = style Xor ToolTipStyle.WS_BORDER

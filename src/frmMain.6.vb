@@ -80,7 +80,7 @@ Partial Public Class frmMain
             Case "lblCompetitorsManager"
                 lblBox5.Visible = False
                 pnlCompetitorsManager.BringToFront()
-                tbKeywordManager.SelectedTab = tbpMyCompetitors
+                tbCompetitorsManager.SelectedTab = tbpMyCompetitors
         End Select
 
 
@@ -351,6 +351,8 @@ Partial Public Class frmMain
         If e.Cancel = False Then
             ' Marked as saved so the HandleDestroyed handler doesn't ask a second time.
             m_Saved = True
+            ' Application.Exit raises Closing on every open form again, this one included.
+            RemoveHandler Me.Closing, AddressOf frmMain_Closing
             Application.Exit()
         End If
 

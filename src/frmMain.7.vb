@@ -161,6 +161,8 @@ Partial Public Class frmMain
 
         AddHandler Filler.Status, AddressOf Status
 
+        m_CurrentActivity = Activity.PageInspector
+
         ' m_Filler holds the running job so other members, such as ShowPageInspectorData, can read
         ' its results.
         m_Filler = Filler
@@ -208,6 +210,7 @@ Partial Public Class frmMain
         AddHandler ReportFill.Progress, AddressOf Progress
 
         m_Filler = ReportFill
+        m_CurrentActivity = Activity.KeywordOcc
 
         ReportFill.FindOccurrence(m_CurrentPage, lstOtherKeywordOccurrence, True, m_Keywords)
         m_StatusForm.ShowDialog(Me)

@@ -233,7 +233,7 @@ Partial Public Class frmMain
 
     Private Sub mnuToolsBMMSN_Click(sender As System.Object, e As System.EventArgs) Handles mnuToolsBMMSN.Click
         MenuClick(lblBacklinksManager, e)
-        tbKeywordManager.SelectedTab = tbpMSNBacklinks
+        tbBacklinksManager.SelectedTab = tbpMSNBacklinks
         tbBacklinksManager.Refresh()
     End Sub
 

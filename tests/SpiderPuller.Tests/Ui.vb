@@ -24,7 +24,11 @@ Public Module Ui
                                       Dim Handle As IntPtr = m_Invoker.Handle
                                       m_Watch = New System.Windows.Forms.Timer With {.Interval = 100, .Enabled = True}
                                       Ready.Set()
-                                      Application.Run()
+                                      ' Closing the main window ends the program with Application.Exit; the next
+                                      ' test starts a new message loop on the same thread.
+                                      Do
+                                          Application.Run()
+                                      Loop
                                   End Sub)
             m_Thread.SetApartmentState(ApartmentState.STA)
             m_Thread.IsBackground = True
@@ -40,7 +44,10 @@ Public Module Ui
                                                Catch ex As Exception
                                                    Failure = ex
                                                End Try
+                                               ' A window left with unsaved results asks once on the way out: No.
+                                               m_Answers.Clear()
                                                For Each Open As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                                   AnswerMessage(DialogResult.No)
                                                    Open.Dispose()
                                                Next
                                            End Sub))
