@@ -66,3 +66,18 @@ Public Class Win32
     Public Declare Function SetWindowLong Lib "user32" Alias "SetWindowLongA" (ByVal hwnd As IntPtr, ByVal nIndex As Integer, ByVal dwNewLong As Integer) As Integer
     Public Const GWL_STYLE As Integer = (-16)
 End Class
+
+''' <summary>
+''' Opens a URL or a document with the desktop's opener. Mono's shell execute on Unix runs no
+''' opener for them, so there the name goes to xdg-open.
+''' </summary>
+Friend Class Process
+    Public Shared Function Start(ByVal FileName As String) As System.Diagnostics.Process
+        Try
+            Return System.Diagnostics.Process.Start(FileName)
+        Catch ex As System.ComponentModel.Win32Exception When Environment.OSVersion.Platform = PlatformID.Unix
+            If FileName.IndexOf("://") < 0 Then FileName = FileName.Replace("\", "/")
+            Return System.Diagnostics.Process.Start(New ProcessStartInfo("xdg-open", """" & FileName & """") With {.UseShellExecute = False})
+        End Try
+    End Function
+End Class

@@ -249,7 +249,7 @@ Partial Public Class frmMain
 
     Private Sub lnkPageURL_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkPageURL.LinkClicked
         ' The link text is handed to the shell, which opens it with the default handler.
-        System.Diagnostics.Process.Start(lnkPageURL.Text)
+        Process.Start(lnkPageURL.Text)
     End Sub
 
     Private Sub FillTyposCombo()

@@ -40,7 +40,7 @@ Public Class frmNew
         End If
         ProjectList = Directory.GetDirectories(Application.StartupPath & "\SEOProjects")
         For Each Project As String In ProjectList
-            Dim sIndex As Integer = Project.LastIndexOf("\")
+            Dim sIndex As Integer = Project.LastIndexOf(Path.DirectorySeparatorChar)
             Project = Project.Substring(sIndex + 1, Project.Length - sIndex - 1)
             lstProjects.Items.Add(Project, 0)
         Next
@@ -138,7 +138,7 @@ Public Class frmNew
 
             ' Closes the wizard once the main form has the project. m_Target must be set before
             ' Finish or Open.
-            Me.Dispose(True)
+            Me.Close()
 
         End With
 
@@ -327,7 +327,7 @@ Public Class frmNew
         Try
             If cmdCancel.Text = "Cancel" Then
                 If MsgBox("Close Wizard?", MsgBoxStyle.YesNo Or MsgBoxStyle.Question) = MsgBoxResult.Yes Then
-                    Me.Dispose(True)
+                    Me.Close()
                     Exit Sub
                 End If
             Else
@@ -764,7 +764,7 @@ Public Class frmNew
 #Region " Open Existing "
 
     Private Sub cmdCancelOpen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdCancelOpen.Click
-        Me.Dispose(True)
+        Me.Close()
     End Sub
 
     Private Sub cmdOpen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdOpen.Click
@@ -777,7 +777,7 @@ Public Class frmNew
             Exit Sub
         Else
             m_Target.LoadProject(Application.StartupPath & "\SEOProjects\" & lstProjects.SelectedItems(0).Text & "\" & lstProjects.SelectedItems(0).Text & ".xml")
-            Me.Dispose(True)
+            Me.Close()
         End If
     End Sub
 

@@ -246,7 +246,7 @@ Public Class frmRegistration
     End Sub
 
     Private Sub cmdBuyNow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdBuyNow.Click
-        System.Diagnostics.Process.Start("http://www.vendor.example/store")
+        Process.Start("http://www.vendor.example/store")
     End Sub
 
     Private Sub cmdCloseRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCloseRegister.Click

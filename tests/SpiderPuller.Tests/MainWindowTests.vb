@@ -8,7 +8,7 @@ Public Class MainWindowTests
                    Ui.Answer(Function(f)
                                  Wizard = f
                                  Assert.Same(Wizard.tbpNewProject, Wizard.tbStartPage.SelectedTab)
-                                 f.Dispose()
+                                 Raise(Wizard.cmdCancelOpen, "Click")
                                  Return True
                              End Function)
                    Main.Show()
@@ -55,6 +55,81 @@ Public Class MainWindowTests
                        Assert.Equal(0, Main.pnlProjectDetails.Controls.GetChildIndex(Item(1)))
                        Assert.Same(Page, CType(Page.Parent, TabControl).SelectedTab)
                    Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub StatusDialogShowsProgressAndStopEndsTheRunningTask()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenExample()
+                   Dim Shown As String = ""
+                   Main.mnuToolsKMKeywordPopularity.PerformClick()
+                   Ui.Answer(Function(f)
+                                 Dim Status As frmStatus = f
+                                 Ui.Await(Function() Status.lblDetails.Text.StartsWith("Getting Keyword Popularity for"))
+                                 Shown = Status.lblStatus.Text
+                                 Status.cmdStop.PerformClick()
+                                 Return True
+                             End Function)
+                   Main.cmdGetPopularity.PerformClick()
+                   Assert.Equal("Getting Keyword Popularity", Shown)
+                   Assert.Equal(1, Main.lstKeywordPopularity.Items.Count)
+                   Assert.Equal(2, Main.lstKeywordPopularity.Items(0).SubItems.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CloseBoxAsksToSaveAndCancelKeepsTheWindowThenYesSavesAndEnds()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenExample()
+                   Dim Project As String = Path.Combine(ProjectsDir, "gardenseeds.example", "RankManager", "GoogleRank.xml")
+                   Ui.AnswerMessage(DialogResult.Cancel)
+                   Main.Close()
+                   Assert.Equal("Do you want to Save Current Results?", Ui.Messages(0))
+                   Assert.True(Main.Visible)
+                   Assert.False(File.Exists(Project))
+                   Ui.AnswerMessage(DialogResult.Yes)
+                   Main.Close()
+                   Assert.True(File.Exists(Project))
+                   Assert.True(Main.IsDisposed)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FileExitAsksToSaveOnceAndNoEndsWithoutSaving()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenExample()
+                   Ui.AnswerMessage(DialogResult.No)
+                   Main.mnuFileExit.PerformClick()
+                   Assert.Equal(New String() {"Do you want to Save Current Results?"}, Ui.Messages.ToArray())
+                   Assert.True(Main.IsDisposed)
+                   Assert.False(Directory.Exists(Path.Combine(ProjectsDir, "gardenseeds.example", "RankManager")))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub HelpShowsAboutAndOpensTheWebPageAndTheHelpFile()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenMain()
+                   Dim Name As String = "", Version As String = ""
+                   Ui.Answer(Function(f)
+                                 Dim About As frmAbout = f
+                                 Name = About.lblNameVal.Text
+                                 Version = About.lblVersionVal.Text
+                                 About.cmdOK.PerformClick()
+                                 Return True
+                             End Function)
+                   Main.mnuHelpAbout.PerformClick()
+                   Assert.Equal("SpiderPuller", Name)
+                   Assert.Equal(Application.ProductVersion, Version)
+
+                   Dim Mark As Integer = OpenedMark()
+                   Main.mnuHelpOnWeb.PerformClick()
+                   Main.mnuHelpSpiderPuller.PerformClick()
+                   Ui.Await(Function() Opened(Mark).Length = 2)
+                   Assert.Equal("http://www.vendor.example/products/productdetails.php?ProductID=1", Opened(Mark)(0))
+                   Assert.EndsWith("index.htm", Opened(Mark)(1))
+                   Assert.True(File.Exists(Path.Combine(Application.StartupPath, "Help", "index.htm")))
                End Sub)
     End Sub
 

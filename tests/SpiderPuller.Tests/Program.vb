@@ -20,7 +20,7 @@ Public Module Program
     Public Function OpenMain() As frmMain
         Dim Main As New frmMain
         Ui.Answer(Function(f)
-                      f.Dispose()
+                      Raise(CType(f, frmNew).cmdCancelOpen, "Click")
                       Return True
                   End Function)
         Main.Show()
@@ -33,7 +33,8 @@ Public Module Program
         If Directory.Exists(Dir) Then Directory.Delete(Dir, True)
         Directory.CreateDirectory(Dir)
         File.Copy(Path.Combine(Application.StartupPath, "data", "www.gardenseeds.example.xml"), Path.Combine(Dir, "gardenseeds.example.xml"))
-        Return Path.Combine(Dir, "gardenseeds.example.xml")
+        ' The program builds its project paths with backslashes (MONO_IOMAP maps them).
+        Return Application.StartupPath & "\SEOProjects\gardenseeds.example\gardenseeds.example.xml"
     End Function
 
     Public Function OpenExample() As frmMain

@@ -51,7 +51,7 @@ Public Module Ui
                                                    Open.Dispose()
                                                Next
                                            End Sub))
-        If Failure IsNot Nothing Then Throw New Exception(Failure.Message, Failure)
+        If Failure IsNot Nothing Then Throw New Exception(Failure.ToString(), Failure)
     End Sub
 
     ''' <summary>Queues the handler of the next modal dialog; it returns True once it has answered.</summary>
