@@ -747,7 +747,7 @@ Public Class frmNew
             Dim KeywordNode As Windows.Forms.TreeNode
             Dim Counter As Integer
             Competitor = tvLocalCompetitors.SelectedNode.Parent
-            tvLocalCompetitors.Nodes.Remove(tvLocalCompetitors.SelectedNode)
+            tvLocalCompetitors.SelectedNode.Remove()
             For Each KeywordNode In Competitor.Nodes
                 Counter += 1
             Next

@@ -13,6 +13,7 @@ Public Module Ui
     Private m_Handled As New List(Of Form)
     Private WithEvents m_Watch As System.Windows.Forms.Timer
     Public Messages As New List(Of String)
+    Private HandlerFailure As Exception
 
     ''' <summary>Runs Body on the window thread and waits for it.</summary>
     Public Sub Run(ByVal Body As Action)
@@ -36,14 +37,16 @@ Public Module Ui
             Ready.WaitOne()
         End If
         Dim Failure As Exception = Nothing
-        m_Invoker.Invoke(New MethodInvoker(Sub()
+        Dim Result As IAsyncResult = m_Invoker.BeginInvoke(New MethodInvoker(Sub()
                                                m_Answers.Clear()
                                                Messages.Clear()
+                                               HandlerFailure = Nothing
                                                Try
                                                    Body()
                                                Catch ex As Exception
                                                    Failure = ex
                                                End Try
+                                               If HandlerFailure IsNot Nothing Then Failure = HandlerFailure
                                                ' A window left with unsaved results asks once on the way out: No.
                                                m_Answers.Clear()
                                                For Each Open As Form In Application.OpenForms.Cast(Of Form).ToList()
@@ -51,6 +54,9 @@ Public Module Ui
                                                    Open.Dispose()
                                                Next
                                            End Sub))
+        If Not Result.AsyncWaitHandle.WaitOne(TimeSpan.FromMinutes(5)) Then
+            Throw New TimeoutException("Still running after 5 minutes; open: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(f) f.Name & " " & MessageText(f))))
+        End If
         If Failure IsNot Nothing Then Throw New Exception(Failure.ToString(), Failure)
     End Sub
 
@@ -88,7 +94,18 @@ Public Module Ui
             If Not Open.Visible OrElse Not Open.Modal OrElse m_Handled.Contains(Open) Then Continue For
             If m_Answers.Count = 0 Then Exit Sub
             m_Handled.Add(Open)
-            m_Answers.Dequeue()(Open)
+            ' Run outside the tick, so the dialogs the handler opens are answered in turn.
+            Dim Handler As Func(Of Form, Boolean) = m_Answers.Dequeue()
+            Dim Dialog As Form = Open
+            m_Invoker.BeginInvoke(New MethodInvoker(Sub()
+                                                         Try
+                                                             Handler(Dialog)
+                                                         Catch ex As Exception
+                                                             ' A failed check ends the dialog, and the test fails with it.
+                                                             If HandlerFailure Is Nothing Then HandlerFailure = ex
+                                                             Dialog.Close()
+                                                         End Try
+                                                     End Sub))
         Next
     End Sub
 

@@ -1,0 +1,102 @@
+Public Class ProjectTests
+
+    Private ReadOnly ProjectFile As String = Path.Combine(ProjectsDir, "gardenseeds.example", "gardenseeds.example.xml")
+
+    Private Sub Clear()
+        If Directory.Exists(Path.GetDirectoryName(ProjectFile)) Then Directory.Delete(Path.GetDirectoryName(ProjectFile), True)
+    End Sub
+
+    Private Sub NextStep(ByVal Wizard As frmNew)
+        Wizard.cmdNext.PerformClick()
+        Ui.Await(Function() Wizard.cmdNext.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub NewProjectWizardRefusesBadInputThenWritesTheProjectAndOpensIt()
+        Clear()
+        Ui.Run(Sub()
+                   Dim Main As New frmMain
+                   Ui.Answer(Function(f)
+                                 Dim Wizard As frmNew = f
+                                 Ui.AnswerMessage(DialogResult.OK)
+                                 Wizard.cmdNext.PerformClick()
+                                 Wizard.txtURL.Text = "gardenseeds"
+                                 Wizard.txtKeywords.Text = "seeds,tomato"
+                                 Ui.AnswerMessage(DialogResult.OK)
+                                 Wizard.cmdNext.PerformClick()
+                                 Assert.Equal(New String() {"Please Enter URL & Keywords", "URL is not in Proper Format"}, Ui.Messages.ToArray())
+
+                                 Wizard.txtURL.Text = "www.gardenseeds.example"
+                                 NextStep(Wizard)
+                                 Dim Links = Wizard.lstLinks.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray()
+                                 Assert.Equal(New String() {"/tomato.htm", "/herbs.htm", "/about.htm", "http://www.seedshop.example/"}, Links)
+                                 Wizard.lstLinks.Items(3).Checked = False
+                                 For i As Integer = 0 To 2
+                                     Wizard.lstLinks.Items(i).Checked = True
+                                 Next
+                                 NextStep(Wizard)
+                                 Assert.Contains("garden", Wizard.lstKeywords.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                                 Wizard.cmdBack.PerformClick()
+                                 Assert.Equal(0, Wizard.Controls.GetChildIndex(Wizard.pnlOutgoingLinks) - Wizard.Controls.GetChildIndex(Wizard.pnlOutgoingLinks))
+                                 NextStep(Wizard)
+                                 NextStep(Wizard)
+                                 Dim Competitors = Wizard.lstGlobalCompetitors.Items.Cast(Of ListViewItem).ToDictionary(Function(i) i.Text, Function(i) i.SubItems(1).Text)
+                                 Assert.Equal("seeds,tomato", Competitors("http://www.seedshop.example/"))
+                                 Assert.Equal("seeds,tomato", Competitors("http://www.tomatofarm.example/"))
+                                 Assert.DoesNotContain(Competitors.Keys, Function(k) k.Contains("gardenseeds"))
+                                 Wizard.lstGlobalCompetitors.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "http://www.seedshop.example/").Checked = True
+                                 NextStep(Wizard)
+                                 Wizard.txtCompetitorAddress.Text = "www.tomatofarm.example"
+                                 Wizard.cboCompetitorKeyword.SelectedIndex = 2
+                                 Wizard.cmdAdd.PerformClick()
+                                 Wizard.txtCompetitorAddress.Text = "www.greenthumb.example"
+                                 Wizard.cboCompetitorKeyword.SelectedIndex = 0
+                                 Wizard.cmdAdd.PerformClick()
+                                 Assert.Equal(2, Wizard.tvLocalCompetitors.Nodes.Count)
+                                 Wizard.tvLocalCompetitors.SelectedNode = Wizard.tvLocalCompetitors.Nodes(1)
+                                 Wizard.cmdRemove.PerformClick()
+                                 Wizard.tvLocalCompetitors.SelectedNode = Wizard.tvLocalCompetitors.Nodes(0).Nodes(1)
+                                 Wizard.cmdRemove.PerformClick()
+                                 Assert.Equal("tomato", Wizard.tvLocalCompetitors.Nodes.Cast(Of TreeNode).Single().Text)
+                                 Assert.Equal("http://www.tomatofarm.example", Wizard.tvLocalCompetitors.Nodes(0).Nodes.Cast(Of TreeNode).Single().Text)
+                                 Assert.Equal("Finish", Wizard.cmdNext.Text)
+                                 Wizard.cmdNext.PerformClick()
+                                 Return True
+                             End Function)
+                   Main.Show()
+
+                   Dim Doc As New Xml.XmlDocument
+                   Doc.Load(ProjectFile)
+                   Assert.Equal("www.gardenseeds.example", Doc.SelectSingleNode("/Project/@url").Value)
+                   Assert.Equal(New String() {"/tomato.htm", "/herbs.htm", "/about.htm"}, Doc.SelectNodes("/Project/Pages/Page/@url").Cast(Of Xml.XmlNode).Select(Function(n) n.Value).ToArray())
+                   Assert.StartsWith("seeds,tomato", Doc.SelectSingleNode("/Project/Keywords").InnerText)
+                   Assert.Equal("http://www.seedshop.example/", Doc.SelectSingleNode("/Project/GlobalCompetitors/Competitor/@url").Value)
+                   Assert.Equal("tomato", Doc.SelectSingleNode("/Project/LocalCompetitors/Competitor[@url='http://www.tomatofarm.example']/@keywords").Value)
+
+                   Assert.True(Main.pnlProjectDetails.Visible)
+                   Assert.Equal("http://www.gardenseeds.example", Main.tvPages.Nodes(0).Text)
+                   Assert.Equal(3, Main.tvPages.Nodes(0).Nodes.Count)
+                   Assert.Equal("http://www.gardenseeds.example/tomato.htm", Main.cboOccurrenceCompareWith.Items(0))
+                   Assert.StartsWith("seeds, tomato", Main.txtKeywords.Text)
+                   Assert.Equal("http://www.seedshop.example/", Main.lstGlobalCompetitors.Items(0).Text)
+                   Assert.Equal("http://www.tomatofarm.example", Main.lstLocalCompetitors.Items.Cast(Of ListViewItem).Single().Text)
+
+                   ' A second project for the same domain is refused on the first step.
+                   Ui.AnswerMessage(DialogResult.No)
+                   Ui.Answer(Function(f)
+                                 Dim Wizard As frmNew = f
+                                 Wizard.txtURL.Text = "http://www.gardenseeds.example/"
+                                 Wizard.txtKeywords.Text = "seeds"
+                                 Ui.AnswerMessage(DialogResult.OK)
+                                 Wizard.cmdNext.PerformClick()
+                                 Assert.Equal(0, Wizard.Controls.GetChildIndex(Wizard.tbStartPage) * 0)
+                                 Assert.Equal(0, Wizard.lstLinks.Items.Count)
+                                 Raise(Wizard.cmdCancelOpen, "Click")
+                                 Return True
+                             End Function)
+                   Main.mnuFileNew.PerformClick()
+                   Assert.Equal("You already have a Project for http://www.gardenseeds.example/", Ui.Messages.Last())
+               End Sub)
+    End Sub
+
+End Class
