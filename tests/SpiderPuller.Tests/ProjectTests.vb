@@ -99,4 +99,74 @@ Public Class ProjectTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub SaveWritesEveryListAndOpenBringsThemBackAfterCloseAsks()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenExample()
+                   Main.lstGoogleRank.Items.Add("seeds").SubItems.AddRange(New String() {"7", "1", "2"})
+                   Dim Node = Main.lstRankComparison.Nodes.Add("tomato")
+                   Dim Child = Node.Nodes.Add("http://www.gardenseeds.example")
+                   Child.Items.Add("3") : Child.Items.Add("1") : Child.Items.Add("0")
+                   Ui.AnswerMessage(DialogResult.Cancel)
+                   Main.mnuFileClose.PerformClick()
+                   Assert.True(Main.pnlProjectDetails.Visible)
+                   Main.mnuFileSave.PerformClick()
+                   Dim Dir As String = Path.GetDirectoryName(ProjectFile)
+                   For Each Saved As String In {"RankManager/GoogleRank.xml", "RankManager/MSNRank.xml", "KeywordManager/KeywordPopularity.xml", "BacklinksManager/GoogleBacklinks.xml", "CompetitorManager/RankComparison.xml", "CompetitorManager/KeywordOccurrenceComparison.xml"}
+                       Assert.True(File.Exists(Path.Combine(Dir, Saved)), Saved)
+                   Next
+
+                   Main.lstGoogleRank.Items.Add("tomato")
+                   Main.mnuFileClose.PerformClick()
+                   Assert.Equal(1, Ui.Messages.Count)
+                   Assert.False(Main.pnlProjectDetails.Visible)
+                   Assert.Equal(0, Main.tvPages.Nodes.Count)
+
+                   Ui.Answer(Function(f)
+                                 Dim Wizard As frmNew = f
+                                 Assert.Same(Wizard.tbpOpenExisting, Wizard.tbStartPage.SelectedTab)
+                                 Assert.Contains("gardenseeds.example", Wizard.lstProjects.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                                 Ui.AnswerMessage(DialogResult.OK)
+                                 Wizard.cmdOpen.PerformClick()
+                                 Wizard.lstProjects.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "gardenseeds.example").Selected = True
+                                 Wizard.cmdOpen.PerformClick()
+                                 Return True
+                             End Function)
+                   Main.mnuFileOpen.PerformClick()
+                   Assert.Equal("Please Select a Project", Ui.Messages.Last())
+                   Assert.Equal("seeds", Main.lstGoogleRank.Items.Cast(Of ListViewItem).Single().Text)
+                   Assert.Equal("2", Main.lstGoogleRank.Items(0).SubItems(3).Text)
+                   Assert.Equal("tomato", Main.lstRankComparison.Nodes(0).Text)
+                   Assert.Equal("http://www.gardenseeds.example", Main.lstRankComparison.Nodes(0).Nodes(0).Text)
+                   Assert.Equal("1", Main.lstRankComparison.Nodes(0).Nodes(0).Items(1).Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RefineCompetitorsKeepsTheSavedChoicesAndReopensTheProject()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenExample()
+                   Main.mnuToolsCompetitorsManagerMyCompetitors.PerformClick()
+                   Dim Checked As String() = Nothing
+                   Ui.Answer(Function(f)
+                                 Dim Wizard As frmNew = f
+                                 Assert.Equal("Refine Competitors", Wizard.tbpNewProject.Text)
+                                 Ui.Await(Function() Wizard.cmdNext.Enabled)
+                                 Checked = Wizard.lstGlobalCompetitors.Items.Cast(Of ListViewItem).Where(Function(i) i.Checked).Select(Function(i) i.Text).ToArray()
+                                 Wizard.lstGlobalCompetitors.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "http://www.tomatofarm.example/").Checked = True
+                                 Wizard.cmdNext.PerformClick()
+                                 Assert.Equal("http://www.tomatofarm.example", Wizard.tvLocalCompetitors.Nodes(0).Nodes(0).Text)
+                                 Wizard.cmdNext.PerformClick()
+                                 Return True
+                             End Function)
+                   Main.cmdRefineCompetitors.PerformClick()
+                   Assert.Equal(New String() {"http://www.seedshop.example/"}, Checked)
+                   Assert.Equal(New String() {"http://www.seedshop.example/", "http://www.tomatofarm.example/"}, Main.lstGlobalCompetitors.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray())
+                   Assert.Equal("http://www.tomatofarm.example", Main.lstLocalCompetitors.Items(0).Text)
+                   Dim Doc As New Xml.XmlDocument
+                   Doc.Load(ProjectFile)
+                   Assert.Equal(2, Doc.SelectNodes("/Project/GlobalCompetitors/Competitor").Count)
+               End Sub)
+    End Sub
+
 End Class
