@@ -395,7 +395,9 @@ Partial Public Class frmMain
             ' "Done" means a task has just filled in results, so the project now counts as
             ' unsaved. The progress display is reset to 0 for the next task.
             m_Saved = False
-            If m_StatusForm.Visible Then m_StatusForm.Hide()
+            ' Close ends the modal dialog and enables the main window again (Hide leaves it disabled
+            ' on Mono); a dialog shown with ShowDialog is not disposed by Close.
+            If m_StatusForm.Visible Then m_StatusForm.Close()
             m_StatusForm.lblProgress.Text = 0 & "%"
             m_StatusForm.pbProgress.Value = 0
             Exit Sub

@@ -73,6 +73,7 @@ Public Class MainWindowTests
                              End Function)
                    Main.cmdGetPopularity.PerformClick()
                    Assert.Equal("Getting Keyword Popularity", Shown)
+                   Assert.True(Main.Enabled)
                    Assert.Equal(1, Main.lstKeywordPopularity.Items.Count)
                    Assert.Equal(2, Main.lstKeywordPopularity.Items(0).SubItems.Count)
                End Sub)
