@@ -16,7 +16,9 @@ cd tests/SpiderPuller.Tests/bin/Debug/net48
 # The runner sits beside the tests, so Application.StartupPath (SEOProjects, Help) is this folder.
 cp "$(dirname "$runner")"/* .
 status=0
+rm -f results.xml
 xvfb-run -a -s "-screen 0 1280x1024x24" mono xunit.console.exe SpiderPuller.Tests.dll -parallel none -noshadow -xml results.xml "$@" || status=$?
+[ -f results.xml ] || { echo "0 passed, 1 failed"; exit 1; }
 total=$(grep -o 'total="[0-9]*"' results.xml | head -1 | grep -o '[0-9]*')
 failed=$(grep -o 'failed="[0-9]*"' results.xml | head -1 | grep -o '[0-9]*')
 echo "$((total - failed)) passed, $failed failed"

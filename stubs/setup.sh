@@ -12,3 +12,4 @@ openssl x509 -req -in adwords.csr -CA ca.crt -CAkey ca.key -CAcreateserial -days
 openssl pkcs12 -export -keypbe PBE-SHA1-3DES -certpbe PBE-SHA1-3DES -macalg sha1 -passout pass: -inkey adwords.key -in adwords.crt -out adwords.pfx
 cp ca.crt /usr/local/share/ca-certificates/webstub-local-ca.crt
 update-ca-certificates >/dev/null 2>&1
+cert-sync /etc/ssl/certs/ca-certificates.crt >/dev/null 2>&1

@@ -1,0 +1,113 @@
+Public Class KeywordManagerTests
+
+    Private Sub SetKeywords(ByVal Main As frmMain, ByVal Keywords As String)
+        Main.mnuToolsKMMyKeywords.PerformClick()
+        Main.txtKeywords.Text = Keywords
+        Ui.AnswerMessage(DialogResult.OK)
+        Main.cmdSaveKeywords.PerformClick()
+    End Sub
+
+    Private Function Rows(ByVal List As ListView) As Dictionary(Of String, String())
+        Return List.Items.Cast(Of ListViewItem).ToDictionary(Function(i) i.Text, Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Skip(1).Select(Function(c) c.Text).ToArray())
+    End Function
+
+    <Fact>
+    Public Sub MyKeywordsSaveAndTyposGenerateAndAdd()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenExample()
+                   Main.mnuToolsKMMyKeywords.PerformClick()
+                   Assert.Equal("seeds, tomato", Main.txtKeywords.Text)
+                   Main.txtKeywords.Text = " seeds, ,herb seeds , tomato"
+                   Assert.True(Main.cmdSaveKeywords.Enabled)
+                   Ui.AnswerMessage(DialogResult.OK)
+                   Main.cmdSaveKeywords.PerformClick()
+                   Assert.Equal("Keywords Updated", Ui.Messages.Last())
+                   Assert.Equal("seeds, herb seeds, tomato", Main.txtKeywords.Text)
+                   Assert.Equal(New String() {"seeds", "herb seeds", "tomato"}, Main.cboKeyword.Items.Cast(Of String).ToArray())
+                   Main.txtKeywords.Text = "  "
+                   Ui.AnswerMessage(DialogResult.OK)
+                   Main.cmdSaveKeywords.PerformClick()
+                   Assert.Equal("No Keywords Defined", Ui.Messages.Last())
+
+                   Ui.AnswerMessage(DialogResult.OK)
+                   Main.cmdGenerateTypos.PerformClick()
+                   Assert.Equal("Please Select a Keyword", Ui.Messages.Last())
+                   Main.cboKeyword.SelectedItem = "tomato"
+                   Main.txtTyposLimit.Text = "4"
+                   Main.cmdGenerateTypos.PerformClick()
+                   Dim Typos = Main.lstTypos.Items.Cast(Of String).ToArray()
+                   Assert.Equal(4, Typos.Length)
+                   Assert.All(Typos, Sub(t) Assert.True(t <> "tomato" AndAlso Math.Abs(t.Length - 6) <= 1))
+                   Main.lstTypos.SelectedIndex = 1
+                   Main.cmdAddTypos.PerformClick()
+                   Assert.Equal("seeds, herb seeds, tomato, " & Typos(1), Main.txtKeywords.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub KeywordPopularityGivesOvertureAndGoogleCounts()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenExample()
+                   Main.mnuToolsKMKeywordPopularity.PerformClick()
+                   Main.cmdGetPopularity.PerformClick()
+                   Dim Found = Rows(Main.lstKeywordPopularity)
+                   Assert.Equal(New String() {"1800", "8"}, Found("seeds"))
+                   Assert.Equal(New String() {"1600", "6"}, Found("tomato"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GoogleSuggestionsComeFromTheSandboxWithPopularityAndCompetition()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenExample()
+                   SetKeywords(Main, "herb")
+                   Main.mnuToolsKMGoogle.PerformClick()
+                   Main.txtLimitGoogle.Text = "2"
+                   Main.cmdSuggestGoogle.PerformClick()
+                   Dim Found = Rows(Main.lstGoogleKeywords)
+                   Assert.Equal(New String() {"herb", "herb seeds"}, Found.Keys.ToArray())
+                   Assert.Equal(New String() {"300", "3"}, Found("herb seeds"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OvertureSuggestionsWithCountsThenGoogleCompetition()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenExample()
+                   SetKeywords(Main, "herb")
+                   Main.mnuToolsKMOverture.PerformClick()
+                   Main.txtLimitOverture.Text = "2"
+                   Main.cmdSuggestOverture.PerformClick()
+                   Dim Found = Rows(Main.lstOvertureKeywords)
+                   Assert.Equal(New String() {"herb", "herb seeds"}, Found.Keys.ToArray())
+                   Assert.Equal(New String() {"400", "4"}, Found("herb"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CompetitorKeywordsAreTheMetaKeywordsOfGooglesTopPagesAndAddingKeepsNewOnes()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenExample()
+                   SetKeywords(Main, "tomato")
+                   Main.mnuToolsKMCompetitors.PerformClick()
+                   Main.txtLimitCompetitors.Text = "2"
+                   Main.cmdSuggestCompetitorKeywords.PerformClick()
+                   Dim Found = Rows(Main.lstCompetitorKeywords)
+                   Assert.Equal(New String() {"tomato", "tomato seeds", "heirloom tomato"}, Found.Keys.ToArray())
+                   Assert.Equal(New String() {"100", "1"}, Found("heirloom tomato"))
+
+                   Main.lstCompetitorKeywords.Items(1).Checked = True
+                   Main.lstCompetitorKeywords.Items(2).Checked = True
+                   Ui.AnswerMessage(DialogResult.OK)
+                   Main.cmdAddCompetitorKeywords.PerformClick()
+                   Assert.Equal("Keywords Added to Keywords List", Ui.Messages.Last())
+                   Assert.Equal("tomato, tomato seeds, heirloom tomato", Main.txtKeywords.Text)
+                   Main.mnuToolsKMCompetitors.PerformClick()
+                   Main.lstCompetitorKeywords.Items(1).Checked = True
+                   Ui.AnswerMessage(DialogResult.OK)
+                   Main.cmdAddCompetitorKeywords.PerformClick()
+                   Assert.Equal("No New Keywords Found", Ui.Messages.Last())
+               End Sub)
+    End Sub
+
+End Class

@@ -1,0 +1,67 @@
+Public Class RankBacklinksTests
+
+    Private Function Rows(ByVal List As ListView) As Dictionary(Of String, String())
+        Return List.Items.Cast(Of ListViewItem).ToDictionary(Function(i) i.Text, Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Skip(1).Select(Function(c) c.Text).ToArray())
+    End Function
+
+    <Fact>
+    Public Sub GoogleYahooAndMSNRankPerKeywordWithinTheDepthFeedMyStatus()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenExample()
+                   Main.mnuToolsKMMyKeywords.PerformClick()
+                   Main.txtKeywords.Text = "seeds,farm"
+                   Ui.AnswerMessage(DialogResult.OK)
+                   Main.cmdSaveKeywords.PerformClick()
+                   Main.mnuToolsRMGoogle.PerformClick()
+                   Main.txtGooglePageDepth.Text = "1"
+                   Main.cmdGoogleRank.PerformClick()
+                   Main.mnuToolsYahoo.PerformClick()
+                   Main.cmdYahooRank.PerformClick()
+                   Main.mnuToolsMSN.PerformClick()
+                   Main.cmdMSNRank.PerformClick()
+                   For Each List As ListView In {Main.lstGoogleRank, Main.lstYahooRank, Main.lstMSNRank}
+                       Dim Found = Rows(List)
+                       Assert.Equal(New String() {"9", "1", "1"}, Found("seeds"))
+                       Assert.Equal(New String() {"1", "0", "0"}, Found("farm"))
+                   Next
+                   Main.mnuToolsSiteManagerMyStatus.PerformClick()
+                   Raise(Main.lblSiteManager, "Click")
+                   Assert.Equal("1", Main.lnkAvgGoogleRank.Text)
+                   Assert.Equal("1", Main.lnkAvgMSNRank.Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BacklinksOfTheSiteWithAnchorTextOrNotFoundOneRowPerSite()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenExample()
+                   Dim Expected As New Dictionary(Of String, String()) From {
+                       {"http://www.greenthumb.example/", New String() {"best tomato seeds", "http://www.gardenseeds.example/tomato.htm"}},
+                       {"http://www.seedshop.example/", New String() {"Garden Seeds tomato seeds", "http://www.gardenseeds.example/"}},
+                       {"http://www.tomatofarm.example/", New String() {"<Not Found>", "<Not Found>"}}}
+                   Main.mnuToolsBMGoogle.PerformClick()
+                   Main.cmdGooglebacklinks.PerformClick()
+                   Assert.Equal(Expected, Rows(Main.lstGoogleBacklinks))
+                   Main.mnuToolsBMYahoo.PerformClick()
+                   Main.cmdYahooBacklinks.PerformClick()
+                   Assert.Equal(Expected, Rows(Main.lstYahooBacklinks))
+                   Main.mnuToolsBMMSN.PerformClick()
+                   Main.txtLimitMSNBacklinks.Text = "2"
+                   Main.cmdMSNBacklinks.PerformClick()
+                   Assert.Equal(Expected.Take(2).ToDictionary(Function(p) p.Key, Function(p) p.Value), Rows(Main.lstMSNBacklinks))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BacklinksSuggestionsAreTheBacklinksOfTheCompetitorsFoundOnGoogle()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenExample()
+                   Main.mnuToolsBMSuggestions.PerformClick()
+                   Main.cmdBacklinksSuggestions.PerformClick()
+                   Dim Found = Main.lstBacklinksSuggestions.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
+                   Assert.NotEmpty(Found)
+                   Assert.Equal(Found.Length, Found.Distinct().Count())
+               End Sub)
+    End Sub
+
+End Class
