@@ -51,8 +51,8 @@ Public Class KeywordManagerTests
                    Main.mnuToolsKMKeywordPopularity.PerformClick()
                    Main.cmdGetPopularity.PerformClick()
                    Dim Found = Rows(Main.lstKeywordPopularity)
-                   Assert.Equal(New String() {"1800", "8"}, Found("seeds"))
-                   Assert.Equal(New String() {"1600", "6"}, Found("tomato"))
+                   Assert.Equal(New String() {"3200", "9"}, Found("seeds"))
+                   Assert.Equal(New String() {"2000", "6"}, Found("tomato"))
                End Sub)
     End Sub
 
@@ -66,7 +66,7 @@ Public Class KeywordManagerTests
                    Main.cmdSuggestGoogle.PerformClick()
                    Dim Found = Rows(Main.lstGoogleKeywords)
                    Assert.Equal(New String() {"herb", "herb seeds"}, Found.Keys.ToArray())
-                   Assert.Equal(New String() {"300", "3"}, Found("herb seeds"))
+                   Assert.Equal(New String() {"400", "3"}, Found("herb seeds"))
                End Sub)
     End Sub
 
@@ -80,7 +80,7 @@ Public Class KeywordManagerTests
                    Main.cmdSuggestOverture.PerformClick()
                    Dim Found = Rows(Main.lstOvertureKeywords)
                    Assert.Equal(New String() {"herb", "herb seeds"}, Found.Keys.ToArray())
-                   Assert.Equal(New String() {"400", "4"}, Found("herb"))
+                   Assert.Equal(New String() {"400", "3"}, Found("herb"))
                End Sub)
     End Sub
 

@@ -21,4 +21,62 @@ Public Class LicenceTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub ActivationWithoutEmailIsRefusedAndWithEmailFailsOnThisHost()
+        EmptyRegistry()
+        Ui.Run(Sub()
+                   Dim Form As New frmRegistration
+                   Ui.AnswerMessage(DialogResult.Yes)
+                   Form.Show()
+                   Form.cmdActivate.PerformClick()
+                   Ui.AnswerMessage(DialogResult.OK)
+                   Form.cmdBeginActivation.PerformClick()
+                   Assert.Equal("E-mail address is Required for Product Activation", Ui.Messages.Last())
+                   Form.txtEmail.Text = "user@gardenseeds.example"
+                   Assert.ThrowsAny(Of Exception)(Sub() Form.cmdBeginActivation.PerformClick())
+                   Assert.Equal("Not Activated", Form.lblStatus.Text)
+                   Assert.False(Form.cmdContinue.Enabled)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RegistrationServerRefusesSoTheStatusIsActivationErrorAndAWrongKeyIsInvalid()
+        EmptyRegistry()
+        Ui.Run(Sub()
+                   Dim Statuses As New List(Of String)
+                   Dim Act As New CodeGen("ACTIVATION_SECRET_PLACEHOLDER")
+                   Act.ApplicationName = "SpiderPuller"
+                   Act.ApplicationVersion = "1.00"
+                   Act.RegistrationURL = "http://www.vendor.example/store/register.php"
+                   AddHandler Act.Status, Sub(m) Statuses.Add(m)
+                   Ui.AnswerMessage(DialogResult.OK)
+                   Act.InitiateRegister("user@gardenseeds.example")
+                   Ui.Await(Function() Statuses.Count > 0)
+                   Assert.Equal("Activation Error", Statuses(0))
+                   Assert.StartsWith("Refused", Ui.Messages(0))
+
+                   Ui.AnswerMessage(DialogResult.OK)
+                   Act.Register("not-a-key")
+                   Assert.Equal("Invalid Registration Code !", Ui.Messages.Last())
+                   Assert.Equal("Registration Failed", Statuses.Last())
+                   Assert.Equal("Not Activated", Act.CheckStatus())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BuyNowOpensTheStoreAndCloseEndsTheProgram()
+        EmptyRegistry()
+        Ui.Run(Sub()
+                   Dim Form As New frmRegistration
+                   Ui.AnswerMessage(DialogResult.No)
+                   Form.Show()
+                   Dim Mark As Integer = OpenedMark()
+                   Form.cmdBuyNow.PerformClick()
+                   Ui.Await(Function() Opened(Mark).Length = 1)
+                   Assert.Equal("http://www.vendor.example/store", Opened(Mark)(0))
+                   Form.cmdClose.PerformClick()
+                   Ui.Await(Function() Not Form.Visible)
+               End Sub)
+    End Sub
+
 End Class

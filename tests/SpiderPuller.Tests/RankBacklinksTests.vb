@@ -16,8 +16,10 @@ Public Class RankBacklinksTests
                    Main.txtGooglePageDepth.Text = "1"
                    Main.cmdGoogleRank.PerformClick()
                    Main.mnuToolsYahoo.PerformClick()
+                   Main.txtYahooPageDepth.Text = "1"
                    Main.cmdYahooRank.PerformClick()
                    Main.mnuToolsMSN.PerformClick()
+                   Main.txtMSNPageDepth.Text = "1"
                    Main.cmdMSNRank.PerformClick()
                    For Each List As ListView In {Main.lstGoogleRank, Main.lstYahooRank, Main.lstMSNRank}
                        Dim Found = Rows(List)
@@ -48,7 +50,8 @@ Public Class RankBacklinksTests
                    Main.mnuToolsBMMSN.PerformClick()
                    Main.txtLimitMSNBacklinks.Text = "2"
                    Main.cmdMSNBacklinks.PerformClick()
-                   Assert.Equal(Expected.Take(2).ToDictionary(Function(p) p.Key, Function(p) p.Value), Rows(Main.lstMSNBacklinks))
+                   ' The two pages found are both of greenthumb.example, and a site gets one row.
+                   Assert.Equal(Expected.Take(1).ToDictionary(Function(p) p.Key, Function(p) p.Value), Rows(Main.lstMSNBacklinks))
                End Sub)
     End Sub
 

@@ -1,0 +1,62 @@
+Public Class CompetitorsTests
+
+    Private Function Tree(ByVal List As TreeListView.TreeListView) As String()
+        Return List.Nodes.Cast(Of TreeListView.Node).SelectMany(Function(n) n.Nodes.Cast(Of TreeListView.Node).Select(Function(c) n.Text & " | " & c.Text & " | " & String.Join(" ", c.Items.Cast(Of TreeListView.Item).Select(Function(i) i.Text)))).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub MyCompetitorsListsShowGlobalAndLocalCompetitorsWithTheirKeywords()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenExample()
+                   Main.mnuToolsCompetitorsManagerMyCompetitors.PerformClick()
+                   Assert.Equal("seeds", Main.lstGlobalCompetitors.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "http://www.seedshop.example/").SubItems(1).Text)
+                   Assert.Equal("tomato", Main.lstLocalCompetitors.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "http://www.tomatofarm.example").SubItems(1).Text)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub KeywordOccurrenceComparisonNeedsAPageThenComparesItWithEachCompetitor()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenExample()
+                   Main.mnuToolsCompetitorsManagerKeywordOcc.PerformClick()
+                   Ui.AnswerMessage(DialogResult.OK)
+                   Main.cmdCompareKeywordOccurrence.PerformClick()
+                   Assert.Equal("Please Select Page to Compare", Ui.Messages.Last())
+                   Main.cboOccurrenceCompareWith.SelectedIndex = 0
+                   Main.cmdCompareKeywordOccurrence.PerformClick()
+                   Dim Rows As String() = Tree(Main.lstKeywordOccurrenceComparison)
+                   Assert.Equal(4, Rows.Length)
+                   Assert.Matches("^tomato \| http://www.gardenseeds.example/tomato.htm \| 13 [0-9]+ [0-9]+ [0-9.]+ %$", Rows.Single(Function(r) r.StartsWith("tomato | http://www.gardenseeds")))
+                   Assert.Contains(Rows, Function(r) r.StartsWith("seeds | http://www.seedshop.example/ | "))
+                   Assert.Contains(Rows, Function(r) r.StartsWith("tomato | http://www.tomatofarm.example | "))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RankComparisonGivesEachKeywordTheSiteAndCompetitorRanks()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenExample()
+                   Main.mnuToolsCompetitorsManagerRank.PerformClick()
+                   Main.cmdCompareRank.PerformClick()
+                   Dim Rows As String() = Tree(Main.lstRankComparison)
+                   Assert.Contains("seeds | http://www.gardenseeds.example | 1 1 1", Rows)
+                   Assert.Contains("seeds | http://www.seedshop.example | 2 2 2", Rows)
+                   Assert.Contains("tomato | http://www.tomatofarm.example | 2 2 2", Rows)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BacklinksComparisonGivesTheSiteAndEachCompetitorTheirTotalsAndFeedsMyStatus()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenExample()
+                   Main.mnuToolsCompetitorsManagerBacklinks.PerformClick()
+                   Main.cmdCompareBacklinks.PerformClick()
+                   Dim Rows = Main.lstCompetitorBacklinks.Items.Cast(Of ListViewItem).Select(Function(i) String.Join(" ", i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Select(Function(c) c.Text))).ToArray()
+                   Assert.Equal("http://www.gardenseeds.example 4 4 4", Rows(0))
+                   Assert.Contains("http://www.seedshop.example/ 1 1 1", Rows)
+                   Raise(Main.lblSiteManager, "Click")
+                   Assert.Equal("4", Main.lnkYahooBacklinks.Text)
+               End Sub)
+    End Sub
+
+End Class
