@@ -5,9 +5,8 @@ Imports Microsoft.Win32
 Imports System.Threading
 Namespace SEOBase
 ''' <summary>
-''' Downloads one URL on a background thread. The Status, DataArrival and ErrorMessage events from
-''' the download are raised on that thread, so handlers touching controls must marshal to the UI
-''' thread.
+''' Downloads one URL: called from a window, in that window's message loop, otherwise on a
+''' background thread, where the Status, DataArrival and ErrorMessage events are raised too.
 ''' </summary>
 Public Class WebFetcher
     Public Event DataArrival(ByVal Data As String)
@@ -29,6 +28,12 @@ Public Class WebFetcher
             m_URL = "http://" & m_URL
         End If
         RaiseEvent Status("Connecting to " & URL)
+        ' Called from a window, the download runs later in its message loop, so the handlers that
+        ' fill the window's lists run on the window's thread.
+        If SynchronizationContext.Current IsNot Nothing Then
+            SynchronizationContext.Current.Post(Sub(State) Start(), Nothing)
+            Exit Sub
+        End If
         ObjThread = New Thread(AddressOf Start)
         ' Background, so an unfinished download does not keep the process alive on exit.
         ObjThread.IsBackground = True

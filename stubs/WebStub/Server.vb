@@ -136,7 +136,7 @@ Module Server
             Case "adwords.google.com"
                 Return SandboxSuggestions(Param(Target, "keywords"))
             Case "www.vendor.example", "www.productstore.example"
-                Return "<html><body>" & vbLf & "Refused: this licence server activates and registers no copy." & vbLf & "</body></html>"
+                Return "Refused: this licence server activates and registers no copy."
         End Select
         For Each P As Page In m_Pages
             If P.Host = Host AndAlso (P.Path = Target.AbsolutePath OrElse (P.Path = "/" AndAlso Target.AbsolutePath = "/index.htm")) Then Return P.Html

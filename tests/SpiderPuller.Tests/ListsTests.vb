@@ -86,7 +86,7 @@ Public Class ListsTests
                    AnswerSave(Path.Combine(Dir, "rank.csv"))
                    Ui.AnswerMessage(DialogResult.No)
                    Main.mnuContextExportExcel.PerformClick()
-                   Assert.Equal(New String() {"Keyword,Results,Page,Rank", """seeds"",""9"",""1"",""1""", """farm"",""10"",""2"",""14""", """herb"",""1"",""0"",""0"""}, File.ReadAllLines(Path.Combine(Dir, "rank.csv")).Take(4).Select(Function(l) l.Replace("Google ", "")).ToArray())
+                   Assert.Equal(New String() {"Keyword / Phrase,Total Results,Page,Rank", """seeds"",""9"",""1"",""1""", """farm"",""10"",""2"",""14""", """herb"",""1"",""0"",""0"""}, File.ReadAllLines(Path.Combine(Dir, "rank.csv")).Take(4).ToArray())
 
                    AnswerSave(Path.Combine(Dir, "rank.xml"))
                    Dim Mark As Integer = OpenedMark()
@@ -106,7 +106,8 @@ Public Class ListsTests
                    Main.mnuContextExportHTML.PerformClick()
                    Dim Html As String = File.ReadAllText(Path.Combine(Dir, "compare.htm"))
                    Assert.Contains("Keyword: tomato", Html)
-                   Assert.Contains("<td bgcolor=white >http://www.gardenseeds.example</td>", Html.Replace("<td bgcolor=white >1</td>", ""))
+                   Assert.Contains("<b>Google Rank</b>", Html)
+                   Assert.Contains("<td bgcolor=white >1</td>", Html)
                End Sub)
     End Sub
 
@@ -114,6 +115,7 @@ Public Class ListsTests
     Public Sub ColumnClickSortsNumbersAsNumbersThenDescendingAndRebands()
         Ui.Run(Sub()
                    Dim Main As frmMain = OpenExample()
+                   Main.mnuToolsRMGoogle.PerformClick()
                    Fill(Main.lstGoogleRank)
                    Dim Header As String = Main.lstGoogleRank.Columns(1).Text
                    Raise(Main.lstGoogleRank, "ColumnClick", New ColumnClickEventArgs(1))

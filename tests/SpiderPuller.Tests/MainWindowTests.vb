@@ -64,13 +64,12 @@ Public Class MainWindowTests
                    Dim Main As frmMain = OpenExample()
                    Dim Shown As String = ""
                    Main.mnuToolsKMKeywordPopularity.PerformClick()
-                   Ui.Answer(Function(f)
-                                 Dim Status As frmStatus = f
-                                 Ui.Await(Function() Status.lblDetails.Text.StartsWith("Getting Keyword Popularity for"))
-                                 Shown = Status.lblStatus.Text
-                                 Status.cmdStop.PerformClick()
-                                 Return True
-                             End Function)
+                   ' The Stop press waits behind the task's first download, as a click on the dialog does.
+                   Ui.Post(Sub()
+                               Dim Status As frmStatus = Application.OpenForms.OfType(Of frmStatus)().Single()
+                               Shown = Status.lblStatus.Text
+                               Status.cmdStop.PerformClick()
+                           End Sub)
                    Main.cmdGetPopularity.PerformClick()
                    Assert.Equal("Getting Keyword Popularity", Shown)
                    Assert.True(Main.Enabled)
