@@ -34,43 +34,45 @@ Namespace TreeListView
         End Property
     End Class
 
-    Public Class ColumnCollection
+    ''' <summary>A list of the control's columns, items or nodes; adding one redraws the control.</summary>
+    Public MustInherit Class OwnedCollection(Of T)
         Inherits CollectionBase
-        Private m_Owner As Control
+        Protected m_Owner As Control
         Friend Sub New(ByVal Owner As Control)
             m_Owner = Owner
         End Sub
-        Default Public ReadOnly Property Item(ByVal Index As Integer) As Column
+        Default Public ReadOnly Property Item(ByVal Index As Integer) As T
             Get
-                Return CType(List(Index), Column)
+                Return DirectCast(List(Index), T)
             End Get
         End Property
-        Public Function Add(ByVal NewColumn As Column) As Column
-            List.Add(NewColumn)
+        Protected Function AddNew(ByVal NewItem As T) As T
+            List.Add(NewItem)
             m_Owner.Invalidate()
-            Return NewColumn
+            Return NewItem
+        End Function
+    End Class
+
+    Public Class ColumnCollection
+        Inherits OwnedCollection(Of Column)
+        Friend Sub New(ByVal Owner As Control)
+            MyBase.New(Owner)
+        End Sub
+        Public Function Add(ByVal NewColumn As Column) As Column
+            Return AddNew(NewColumn)
         End Function
         Public Function Add(ByVal Text As String, ByVal Width As Integer) As Column
-            Return Add(New Column With {.Text = Text, .Width = Width})
+            Return AddNew(New Column With {.Text = Text, .Width = Width})
         End Function
     End Class
 
     Public Class ItemCollection
-        Inherits CollectionBase
-        Private m_Owner As Control
+        Inherits OwnedCollection(Of Item)
         Friend Sub New(ByVal Owner As Control)
-            m_Owner = Owner
+            MyBase.New(Owner)
         End Sub
-        Default Public ReadOnly Property Item(ByVal Index As Integer) As Item
-            Get
-                Return CType(List(Index), Item)
-            End Get
-        End Property
         Public Function Add(ByVal Text As String) As Item
-            Dim NewItem As New Item(Text, m_Owner)
-            List.Add(NewItem)
-            m_Owner.Invalidate()
-            Return NewItem
+            Return AddNew(New Item(Text, m_Owner))
         End Function
     End Class
 
@@ -120,22 +122,14 @@ Namespace TreeListView
     End Class
 
     Public Class NodeCollection
-        Inherits CollectionBase
-        Private m_Owner As Control
+        Inherits OwnedCollection(Of Node)
         Friend Sub New(ByVal Owner As Control)
-            m_Owner = Owner
+            MyBase.New(Owner)
         End Sub
-        Default Public ReadOnly Property Item(ByVal Index As Integer) As Node
-            Get
-                Return CType(List(Index), Node)
-            End Get
-        End Property
         Public Function Add(ByVal Text As String) As Node
             Dim NewNode As New Node(Text, m_Owner)
             NewNode.m_ID = List.Count
-            List.Add(NewNode)
-            m_Owner.Invalidate()
-            Return NewNode
+            Return AddNew(NewNode)
         End Function
         Protected Overrides Sub OnClearComplete()
             m_Owner.Invalidate()

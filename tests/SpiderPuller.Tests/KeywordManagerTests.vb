@@ -7,10 +7,6 @@ Public Class KeywordManagerTests
         Main.cmdSaveKeywords.PerformClick()
     End Sub
 
-    Private Function Rows(ByVal List As ListView) As Dictionary(Of String, String())
-        Return List.Items.Cast(Of ListViewItem).ToDictionary(Function(i) i.Text, Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Skip(1).Select(Function(c) c.Text).ToArray())
-    End Function
-
     <Fact>
     Public Sub MyKeywordsSaveAndTyposGenerateAndAdd()
         Ui.Run(Sub()

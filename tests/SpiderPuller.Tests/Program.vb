@@ -48,6 +48,11 @@ Public Module Program
         Target.GetType().GetMethod("On" & EventName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {If(Args, EventArgs.Empty).GetType()}, Nothing).Invoke(Target, {If(Args, EventArgs.Empty)})
     End Sub
 
+    ''' <summary>A list's rows by their first cell, with the other cells.</summary>
+    Public Function Rows(ByVal List As ListView) As Dictionary(Of String, String())
+        Return List.Items.Cast(Of ListViewItem).ToDictionary(Function(i) i.Text, Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Skip(1).Select(Function(c) c.Text).ToArray())
+    End Function
+
     ''' <summary>Lines the opener stand-in recorded since Mark.</summary>
     Public Function Opened(ByVal Mark As Integer) As String()
         If Not File.Exists(OpenedLog) Then Return New String() {}

@@ -1,9 +1,5 @@
 Public Class RankBacklinksTests
 
-    Private Function Rows(ByVal List As ListView) As Dictionary(Of String, String())
-        Return List.Items.Cast(Of ListViewItem).ToDictionary(Function(i) i.Text, Function(i) i.SubItems.Cast(Of ListViewItem.ListViewSubItem).Skip(1).Select(Function(c) c.Text).ToArray())
-    End Function
-
     <Fact>
     Public Sub GoogleYahooAndMSNRankPerKeywordWithinTheDepthFeedMyStatus()
         Ui.Run(Sub()
