@@ -386,11 +386,6 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub Status(ByVal Status As String, ByVal Details As String)
-        ' Tasks report from their fetch threads; the status dialog is handled on the window's thread.
-        If InvokeRequired Then
-            Invoke(New Action(Of String, String)(AddressOf Me.Status), Status, Details)
-            Exit Sub
-        End If
         If Status = "Done" Then
             ' "Done" means a task has just filled in results, so the project now counts as
             ' unsaved. The progress display is reset to 0 for the next task.
