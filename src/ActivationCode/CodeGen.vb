@@ -56,6 +56,13 @@ Namespace ActivationCode
             Dim MyDecrypter As New Crypter(m_Password)
             Dim tmpValue = MyDecrypter.Decrypt(Data)
 
+            ' An answer that is no activation code (or none, after a failed fetch) is a refusal.
+            If tmpValue = "" Then
+                If Data <> "" Then MsgBox(Data)
+                RaiseEvent Status("Activation Error")
+                Exit Sub
+            End If
+
             If tempValue = tmpValue Then
                 SaveSettings(m_ApplicationName, "MSdInt", "ActivationCode", Data)
                 MsgBox("Product Activated", MsgBoxStyle.Information)

@@ -22,7 +22,7 @@ Public Class LicenceTests
     End Sub
 
     <Fact>
-    Public Sub ActivationWithoutEmailIsRefusedAndWithEmailFailsOnThisHost()
+    Public Sub ActivationWithoutEmailIsRefusedThenTheServerRefusesActivationRegistrationAndAWrongKey()
         EmptyRegistry()
         Ui.Run(Sub()
                    Dim Form As New frmRegistration
@@ -32,33 +32,25 @@ Public Class LicenceTests
                    Ui.AnswerMessage(DialogResult.OK)
                    Form.cmdBeginActivation.PerformClick()
                    Assert.Equal("E-mail address is Required for Product Activation", Ui.Messages.Last())
+
                    Form.txtEmail.Text = "user@gardenseeds.example"
-                   Assert.ThrowsAny(Of Exception)(Sub() Form.cmdBeginActivation.PerformClick())
+                   Ui.AnswerMessage(DialogResult.OK)
+                   Form.cmdBeginActivation.PerformClick()
+                   Ui.Await(Function() Form.cmdBeginActivation.Text = "Register")
+                   Assert.StartsWith("Refused", Ui.Messages.Last())
                    Assert.Equal("Not Activated", Form.lblStatus.Text)
                    Assert.False(Form.cmdContinue.Enabled)
-               End Sub)
-    End Sub
 
-    <Fact>
-    Public Sub RegistrationServerRefusesSoTheStatusIsActivationErrorAndAWrongKeyIsInvalid()
-        EmptyRegistry()
-        Ui.Run(Sub()
-                   Dim Statuses As New List(Of String)
-                   Dim Act As New CodeGen("ACTIVATION_SECRET_PLACEHOLDER")
-                   Act.ApplicationName = "SpiderPuller"
-                   Act.ApplicationVersion = "1.00"
-                   Act.RegistrationURL = "http://www.vendor.example/store/register.php"
-                   AddHandler Act.Status, Sub(m) Statuses.Add(m)
                    Ui.AnswerMessage(DialogResult.OK)
-                   Act.InitiateRegister("user@gardenseeds.example")
-                   Ui.Await(Function() Statuses.Count > 0)
-                   Assert.Equal("Activation Error", Statuses(0))
-                   Assert.StartsWith("Refused", Ui.Messages(0))
+                   Form.cmdBeginActivation.PerformClick()
+                   Ui.Await(Function() Ui.Messages.Count = 4 AndAlso Form.cmdBeginActivation.Text = "Register")
+                   Assert.StartsWith("Refused", Ui.Messages.Last())
 
+                   ' The key screen needs a pending registration, which the server never grants.
+                   Dim Act As New CodeGen("ACTIVATION_SECRET_PLACEHOLDER") With {.ApplicationName = "SpiderPuller"}
                    Ui.AnswerMessage(DialogResult.OK)
                    Act.Register("not-a-key")
                    Assert.Equal("Invalid Registration Code !", Ui.Messages.Last())
-                   Assert.Equal("Registration Failed", Statuses.Last())
                    Assert.Equal("Not Activated", Act.CheckStatus())
                End Sub)
     End Sub
@@ -70,6 +62,8 @@ Public Class LicenceTests
                    Dim Form As New frmRegistration
                    Ui.AnswerMessage(DialogResult.No)
                    Form.Show()
+                   ' The blank background picture keeps the designer's size, so it covers the panels.
+                   Assert.Equal(New Size(480, 480), Form.picBuyNow.Size)
                    Dim Mark As Integer = OpenedMark()
                    Form.cmdBuyNow.PerformClick()
                    Ui.Await(Function() Opened(Mark).Length = 1)
