@@ -10,6 +10,6 @@ port=${WEBSTUB_PORT:-8321}
 mono stubs/WebStub/bin/Debug/net48/WebStub.exe "$port" stubs/web stubs/certs/adwords.pfx &
 stub=$!
 trap 'kill $stub' EXIT
-export http_proxy=http://127.0.0.1:$port PATH="$PWD/stubs:$PATH" MONO_IOMAP=all
+export http_proxy=http://127.0.0.1:$port PATH="$PWD/stubs:$PATH" MONO_IOMAP=all FONTCONFIG_FILE="$PWD/fonts.conf"
 cd src/bin/Debug/net48
 if [ -n "${DISPLAY:-}" ]; then mono SpiderPuller.exe; else xvfb-run -a -s "-screen 0 1280x1024x24" mono SpiderPuller.exe; fi

@@ -10,7 +10,7 @@ port=${WEBSTUB_PORT:-8321}
 mono stubs/WebStub/bin/Debug/net48/WebStub.exe "$port" stubs/web stubs/certs/adwords.pfx &
 stub=$!
 trap 'kill $stub' EXIT
-export http_proxy=http://127.0.0.1:$port PATH="$PWD/stubs:$PATH" MONO_IOMAP=all XDG_OPEN_LOG="$PWD/stubs/opened.log"
+export http_proxy=http://127.0.0.1:$port PATH="$PWD/stubs:$PATH" MONO_IOMAP=all FONTCONFIG_FILE="$PWD/fonts.conf" XDG_OPEN_LOG="$PWD/stubs/opened.log"
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 cd tests/SpiderPuller.Tests/bin/Debug/net48
 # The runner sits beside the tests, so Application.StartupPath (SEOProjects, Help) is this folder.

@@ -477,6 +477,19 @@ Partial Public Class frmMain
         End Select
     End Sub
 
+    ''' <summary>
+    ''' Lays out the lists of the tab page that comes to show again: Mono leaves the column header
+    ''' row of a list undrawn when the list was cleared or filled while its page was hidden.
+    ''' </summary>
+    Private Sub TabShown(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbSiteManager.SelectedIndexChanged, tbKeywordManager.SelectedIndexChanged, tbRankManager.SelectedIndexChanged, tbBacklinksManager.SelectedIndexChanged, tbCompetitorsManager.SelectedIndexChanged
+        For Each List As Control In CType(sender, TabControl).SelectedTab.Controls
+            If TypeOf List Is ListView Then
+                CType(List, ListView).BeginUpdate()
+                CType(List, ListView).EndUpdate()
+            End If
+        Next
+    End Sub
+
 #Region "Time Saving methods"
 
     Private Sub SaveData(ByRef lstSource As ListView, ByVal DataType As String)

@@ -564,7 +564,8 @@ Public Class frmNew
     End Sub
 
     Private Sub FillCompetitors()
-        ' Static keeps the position between calls for this form instance. Each GoogleResults
+        ' Static keeps the position between calls for this form instance, and goes back to -1 when
+        ' the keywords are done, so each FetchCompetitors queries them all. Each GoogleResults
         ' callback calls back in here, so exactly one keyword is queried per round trip.
         Static nPos As Integer = -1
         ' A Stop click only sets this flag. The query already running still completes and its
@@ -583,6 +584,7 @@ Public Class frmNew
             Google.GetResults(m_Keywords(nPos), "")
             pnlStatus.Visible = True
         Else
+            nPos = -1
             pnlCompetitors.Enabled = True
             pnlStatus.Visible = False
             m_GlobalComputed = True

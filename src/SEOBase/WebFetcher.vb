@@ -42,6 +42,18 @@ Public Class WebFetcher
         ObjThread.Start()
 
     End Sub
+    ''' <summary>
+    ''' The fillers' pause between requests; it ends early once Stopped holds. In a window's
+    ''' message loop the window goes on painting and taking clicks (a Stop among them) meanwhile.
+    ''' </summary>
+    Public Shared Sub Pause(ByVal Milliseconds As Integer, ByVal Stopped As Func(Of Boolean))
+        Dim EndTime As Date = Now.AddMilliseconds(Milliseconds)
+        Do While Now < EndTime And Not Stopped()
+            If SynchronizationContext.Current IsNot Nothing Then Application.DoEvents()
+            Thread.Sleep(20)
+        Loop
+    End Sub
+
     Private Sub Start()
 
         Try

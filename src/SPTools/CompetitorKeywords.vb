@@ -71,8 +71,8 @@ Namespace SPTools
                 End If
             Next
             SetProgress()
-            ' Waits 2 seconds between searches, blocking the calling thread.
-            System.Threading.Thread.Sleep(2000)
+            ' Waits 2 seconds between searches, or until stopped.
+            WebFetcher.Pause(2000, Function() m_Stop)
             GetResults()
         End Sub
 
@@ -156,6 +156,11 @@ Namespace SPTools
                 OverKeyword &= CStr(m_FinalList(X) & ",")
             Next
 
+            ' A search that found nothing ends here, with the list empty.
+            If OverKeyword = "" Then
+                RaiseEvent Status("Done", "")
+                Exit Sub
+            End If
             ' Drops the trailing comma left by the join above.
             OverKeyword = OverKeyword.Substring(0, OverKeyword.Length - 1)
 

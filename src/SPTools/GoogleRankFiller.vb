@@ -58,10 +58,9 @@ Namespace SPTools
         Private Sub GetStatus(ByVal Message As String)
             RaiseEvent Status("Getting Google Rank", Message)
             ' Any "Done" moves to the next keyword, whether the row handler raised it or the
-            ' finder's message was forwarded. The two-second pause blocks the thread that raised
-            ' the event.
+            ' finder's message was forwarded, after a two-second pause that a Stop cuts short.
             If Message = "Done" Then
-                Threading.Thread.Sleep(2000)
+                SEOBase.WebFetcher.Pause(2000, Function() m_Stop)
                 FillRank()
             End If
         End Sub

@@ -58,9 +58,9 @@ Namespace SPTools
         Private Sub GetStatus(ByVal Message As String)
             RaiseEvent Status("Getting MSN Rank", Message)
             ' Any "Done" moves on, whether it comes from the row handler or is forwarded from the
-            ' finder. The two-second sleep holds the thread that raised the event.
+            ' finder, after a two-second pause that a Stop cuts short.
             If Message = "Done" Then
-                Threading.Thread.Sleep(2000)
+                SEOBase.WebFetcher.Pause(2000, Function() m_Stop)
                 FillRank()
             End If
         End Sub

@@ -78,8 +78,8 @@ Namespace SPTools
                 End If
             Next
             SetProgress()
-            ' Waits 5 seconds between requests, blocking the calling thread.
-            System.Threading.Thread.Sleep(5000)
+            ' Waits 5 seconds between requests, or until stopped.
+            WebFetcher.Pause(5000, Function() m_Stop)
             GetKeywords()
         End Sub
 #End Region
@@ -111,7 +111,7 @@ Namespace SPTools
             m_Target.Items(m_CurrentComp).SubItems.Add(CStr(Count))
 
             SetProgress()
-            System.Threading.Thread.Sleep(1000)
+            WebFetcher.Pause(1000, Function() m_Stop)
             GetCompetition()
         End Sub
 #End Region

@@ -68,7 +68,7 @@ Namespace SPTools
                 li.BackColor = Color.White
             End If
             SetProgress()
-            System.Threading.Thread.Sleep(5000)
+            WebFetcher.Pause(5000, Function() m_Stop)
             GetOverture()
         End Sub
 
@@ -97,7 +97,7 @@ Namespace SPTools
             ' must stay put until the result arrives.
             m_Target.Items(m_CurrentGoogle).SubItems.Add(CStr(Count))
             SetProgress()
-            System.Threading.Thread.Sleep(2000)
+            WebFetcher.Pause(2000, Function() m_Stop)
             GetGoogle()
         End Sub
         ''' <summary>

@@ -103,8 +103,8 @@ Namespace SPTools
             Next
 
             SetProgress()
-            ' Waits 10 seconds between seeds, blocking the calling thread.
-            System.Threading.Thread.Sleep(10000)
+            ' Waits 10 seconds between seeds, or until stopped.
+            WebFetcher.Pause(10000, Function() m_Stop)
             GetKeywords()
         End Sub
 
@@ -116,6 +116,11 @@ Namespace SPTools
             Next
 
 
+            ' A search that found nothing ends here, with the list empty.
+            If OverKeyword = "" Then
+                RaiseEvent Status("Done", "")
+                Exit Sub
+            End If
             ' Drops the trailing comma left by the join above.
             OverKeyword = OverKeyword.Substring(0, OverKeyword.Length - 1)
             m_FillingStarted = True

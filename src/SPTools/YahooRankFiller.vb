@@ -60,9 +60,9 @@ Namespace SPTools
         Private Sub GetStatus(ByVal Message As String)
             RaiseEvent Status("Getting Yahoo Rank", Message)
             ' Any "Done" advances, whether the row handler raised it or the finder's message was
-            ' forwarded. The two-second sleep blocks the thread raising the event.
+            ' forwarded, after a two-second pause that a Stop cuts short.
             If Message = "Done" Then
-                Threading.Thread.Sleep(2000)
+                SEOBase.WebFetcher.Pause(2000, Function() m_Stop)
                 FillRank()
             End If
         End Sub

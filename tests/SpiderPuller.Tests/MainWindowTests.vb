@@ -59,22 +59,57 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub StatusDialogShowsProgressAndStopEndsTheRunningTask()
+    Public Sub StatusDialogShowsProgressAndStopDuringAPauseEndsTheRunningTask()
         Ui.Run(Sub()
                    Dim Main As frmMain = OpenExample()
                    Dim Shown As String = ""
                    Main.mnuToolsKMKeywordPopularity.PerformClick()
-                   ' The Stop press waits behind the task's first download, as a click on the dialog does.
-                   Ui.Post(Sub()
-                               Dim Status As frmStatus = Application.OpenForms.OfType(Of frmStatus)().Single()
-                               Shown = Status.lblStatus.Text
-                               Status.cmdStop.PerformClick()
-                           End Sub)
+                   ' Stop is pressed a second in, while the task pauses 5 s after its first keyword.
+                   Dim Clock As New System.Windows.Forms.Timer With {.Interval = 1000}
+                   AddHandler Clock.Tick, Sub()
+                                              Clock.Stop()
+                                              Dim Status As frmStatus = Application.OpenForms.OfType(Of frmStatus)().SingleOrDefault()
+                                              If Status Is Nothing Then Exit Sub
+                                              Shown = Status.lblStatus.Text & " " & Status.lblProgress.Text
+                                              Status.cmdStop.PerformClick()
+                                          End Sub
+                   Clock.Start()
+                   Dim Started As Date = Now
                    Main.cmdGetPopularity.PerformClick()
-                   Assert.Equal("Getting Keyword Popularity", Shown)
+                   Assert.InRange((Now - Started).TotalSeconds, 0, 4)
+                   Assert.Equal("Getting Keyword Popularity 25%", Shown)
                    Assert.True(Main.Enabled)
                    Assert.Equal(1, Main.lstKeywordPopularity.Items.Count)
                    Assert.Equal(2, Main.lstKeywordPopularity.Items(0).SubItems.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TabPagesKeepTheirControlsInsideAndHiddenListsTheirHeaders()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenExample()
+                   Main.mnuToolsKMKeywordPopularity.PerformClick()
+                   Main.lstKeywordPopularity.Items.Add("seeds")
+                   Main.mnuToolsKMMyKeywords.PerformClick()
+                   Main.LoadProject(OpenExampleFile())
+                   Main.mnuToolsKMKeywordPopularity.PerformClick()
+                   Dim Painted As Date = Now.AddSeconds(1)
+                   Ui.Await(Function() Now > Painted)
+                   ' The header row is drawn in the control colour; without it the list's background shows.
+                   Dim List As ListView = Main.lstKeywordPopularity
+                   Dim Strip As Rectangle = List.RectangleToScreen(New Rectangle(0, 4, List.ClientSize.Width \ 2, 8))
+                   Using Shot As New Bitmap(Strip.Width, Strip.Height)
+                       Graphics.FromImage(Shot).CopyFromScreen(Strip.Location, Point.Empty, Strip.Size)
+                       Dim Background As Integer = Enumerable.Range(0, Shot.Width).Count(Function(x) Shot.GetPixel(x, 4).ToArgb() = List.BackColor.ToArgb())
+                       Assert.InRange(Background, 0, Shot.Width \ 2)
+                   End Using
+
+                   Main.WindowState = FormWindowState.Normal
+                   Main.Size = New Size(900, 700)
+                   Main.mnuToolsKMGoogle.PerformClick()
+                   Dim Page As Rectangle = Main.tbpGoogleSuggestions.ClientRectangle
+                   Assert.True(Page.Contains(Main.cmdAddGoogleKeywords.Bounds), Main.cmdAddGoogleKeywords.Bounds.ToString() & " in " & Page.ToString())
+                   Assert.True(Page.Contains(Main.lstGoogleKeywords.Bounds), Main.lstGoogleKeywords.Bounds.ToString() & " in " & Page.ToString())
                End Sub)
     End Sub
 
@@ -121,7 +156,7 @@ Public Class MainWindowTests
                              End Function)
                    Main.mnuHelpAbout.PerformClick()
                    Assert.Equal("SpiderPuller", Name)
-                   Assert.Equal(Application.ProductVersion, Version)
+                   Assert.Equal("1.00", Version)
 
                    Dim Mark As Integer = OpenedMark()
                    Main.mnuHelpOnWeb.PerformClick()

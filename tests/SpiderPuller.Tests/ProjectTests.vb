@@ -100,6 +100,38 @@ Public Class ProjectTests
     End Sub
 
     <Fact>
+    Public Sub WizardButtonsStayOnTheirPageAndAfterBackNewKeywordsGiveNewGlobalCompetitors()
+        Clear()
+        Ui.Run(Sub()
+                   Dim Main As New frmMain
+                   Dim Found As Dictionary(Of String, String) = Nothing
+                   Ui.Answer(Function(f)
+                                 Dim Wizard As frmNew = f
+                                 Assert.InRange(Wizard.cmdNext.Bottom, 0, Wizard.tbpNewProject.ClientSize.Height)
+                                 Wizard.txtURL.Text = "www.gardenseeds.example"
+                                 Wizard.txtKeywords.Text = "seeds"
+                                 For i As Integer = 1 To 3
+                                     NextStep(Wizard)
+                                 Next
+                                 Assert.Equal("seeds", Wizard.lstGlobalCompetitors.Items.Cast(Of ListViewItem).First(Function(c) c.Text = "http://www.seedshop.example/offers.htm").SubItems(1).Text)
+                                 For i As Integer = 1 To 3
+                                     Wizard.cmdBack.PerformClick()
+                                 Next
+                                 Wizard.txtKeywords.Text = "tomato"
+                                 For i As Integer = 1 To 3
+                                     NextStep(Wizard)
+                                 Next
+                                 Found = Wizard.lstGlobalCompetitors.Items.Cast(Of ListViewItem).ToDictionary(Function(c) c.Text, Function(c) c.SubItems(1).Text)
+                                 Raise(Wizard.cmdCancelOpen, "Click")
+                                 Return True
+                             End Function)
+                   Main.Show()
+                   Assert.Contains("http://www.tomatofarm.example/", Found.Keys)
+                   Assert.All(Found.Values, Sub(k) Assert.Equal("tomato", k))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SaveWritesEveryListAndOpenBringsThemBackAfterCloseAsks()
         Ui.Run(Sub()
                    Dim Main As frmMain = OpenExample()
