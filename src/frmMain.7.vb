@@ -276,9 +276,21 @@ Partial Public Class frmMain
         Return KeywordList.Substring(0, KeywordList.Length - 1)
     End Function
 
+    ''' <summary>
+    ''' Set while the focus is inside My Keywords: Mono raises the page's Enter each time the focus
+    ''' moves between its controls, and Leave only when it goes out.
+    ''' </summary>
+    Private m_InMyKeywords As Boolean
+
     Private Sub tbpMyKeywords_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbpMyKeywords.Enter
+        If m_InMyKeywords Then Exit Sub
+        m_InMyKeywords = True
         txtKeywords.Text = BeautifyKeywords(m_Keywords)
         Me.FillTyposCombo()
+    End Sub
+
+    Private Sub tbpMyKeywords_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbpMyKeywords.Leave
+        m_InMyKeywords = False
     End Sub
 
     Private Sub cmdSaveKeywords_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdSaveKeywords.Click

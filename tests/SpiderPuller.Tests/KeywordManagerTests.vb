@@ -7,34 +7,50 @@ Public Class KeywordManagerTests
         Main.cmdSaveKeywords.PerformClick()
     End Sub
 
+    ''' <summary>Moves the focus to Target as a click does, and lets the window thread run.</summary>
+    Private Sub FocusOn(ByVal Target As Control)
+        Target.Focus()
+        Application.DoEvents()
+    End Sub
+
     <Fact>
     Public Sub MyKeywordsSaveAndTyposGenerateAndAdd()
         Ui.Run(Sub()
                    Dim Main As frmMain = OpenExample()
                    Main.mnuToolsKMMyKeywords.PerformClick()
+                   FocusOn(Main.txtKeywords)
                    Assert.Equal("seeds, tomato", Main.txtKeywords.Text)
                    Main.txtKeywords.Text = " seeds, ,herb seeds , tomato"
+                   FocusOn(Main.cmdSaveKeywords)
                    Assert.True(Main.cmdSaveKeywords.Enabled)
                    Ui.AnswerMessage(DialogResult.OK)
                    Main.cmdSaveKeywords.PerformClick()
                    Assert.Equal("Keywords Updated", Ui.Messages.Last())
                    Assert.Equal("seeds, herb seeds, tomato", Main.txtKeywords.Text)
                    Assert.Equal(New String() {"seeds", "herb seeds", "tomato"}, Main.cboKeyword.Items.Cast(Of String).ToArray())
+                   FocusOn(Main.txtKeywords)
                    Main.txtKeywords.Text = "  "
+                   FocusOn(Main.cmdSaveKeywords)
                    Ui.AnswerMessage(DialogResult.OK)
                    Main.cmdSaveKeywords.PerformClick()
                    Assert.Equal("No Keywords Defined", Ui.Messages.Last())
 
+                   FocusOn(Main.cmdGenerateTypos)
                    Ui.AnswerMessage(DialogResult.OK)
                    Main.cmdGenerateTypos.PerformClick()
                    Assert.Equal("Please Select a Keyword", Ui.Messages.Last())
+                   FocusOn(Main.cboKeyword)
                    Main.cboKeyword.SelectedItem = "tomato"
+                   FocusOn(Main.txtTyposLimit)
                    Main.txtTyposLimit.Text = "4"
+                   FocusOn(Main.cmdGenerateTypos)
                    Main.cmdGenerateTypos.PerformClick()
                    Dim Typos = Main.lstTypos.Items.Cast(Of String).ToArray()
                    Assert.Equal(4, Typos.Length)
                    Assert.All(Typos, Sub(t) Assert.True(t <> "tomato" AndAlso Math.Abs(t.Length - 6) <= 1))
+                   FocusOn(Main.lstTypos)
                    Main.lstTypos.SelectedIndex = 1
+                   FocusOn(Main.cmdAddTypos)
                    Main.cmdAddTypos.PerformClick()
                    Assert.Equal("seeds, herb seeds, tomato, " & Typos(1), Main.txtKeywords.Text)
                End Sub)
@@ -63,6 +79,18 @@ Public Class KeywordManagerTests
                    Dim Found = Rows(Main.lstGoogleKeywords)
                    Assert.Equal(New String() {"herb", "herb seeds"}, Found.Keys.ToArray())
                    Assert.Equal(New String() {"400", "3"}, Found("herb seeds"))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GoogleSuggestionsForAKeywordTheWebLacksEndWithAnEmptyList()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenExample()
+                   SetKeywords(Main, "zucchini")
+                   Main.mnuToolsKMGoogle.PerformClick()
+                   Main.cmdSuggestGoogle.PerformClick()
+                   Assert.Equal(0, Main.lstGoogleKeywords.Items.Count)
+                   Assert.True(Main.Enabled)
                End Sub)
     End Sub
 
