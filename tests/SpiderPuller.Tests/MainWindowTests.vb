@@ -98,8 +98,8 @@ Public Class MainWindowTests
                    ' The header row is drawn in the control colour; without it the list's background shows.
                    Dim List As ListView = Main.lstKeywordPopularity
                    Dim Strip As Rectangle = List.RectangleToScreen(New Rectangle(0, 4, List.ClientSize.Width \ 2, 8))
-                   Using Shot As New Bitmap(Strip.Width, Strip.Height)
-                       Graphics.FromImage(Shot).CopyFromScreen(Strip.Location, Point.Empty, Strip.Size)
+                   Using Shot As New Bitmap(Strip.Width, Strip.Height), Screen As Graphics = Graphics.FromImage(Shot)
+                       Screen.CopyFromScreen(Strip.Location, Point.Empty, Strip.Size)
                        Dim Background As Integer = Enumerable.Range(0, Shot.Width).Count(Function(x) Shot.GetPixel(x, 4).ToArgb() = List.BackColor.ToArgb())
                        Assert.InRange(Background, 0, Shot.Width \ 2)
                    End Using
