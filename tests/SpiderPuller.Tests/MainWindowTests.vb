@@ -160,6 +160,7 @@ Public Class MainWindowTests
 
                    Dim Mark As Integer = OpenedMark()
                    Main.mnuHelpOnWeb.PerformClick()
+                   Ui.Await(Function() Opened(Mark).Length = 1)
                    Main.mnuHelpSpiderPuller.PerformClick()
                    Ui.Await(Function() Opened(Mark).Length = 2)
                    Assert.Equal("http://www.vendor.example/products/productdetails.php?ProductID=1", Opened(Mark)(0))
