@@ -64,19 +64,20 @@ Public Class MainWindowTests
                    Dim Main As frmMain = OpenExample()
                    Dim Shown As String = ""
                    Main.mnuToolsKMKeywordPopularity.PerformClick()
-                   ' Stop is pressed a second in, while the task pauses 5 s after its first keyword.
-                   Dim Clock As New System.Windows.Forms.Timer With {.Interval = 1000}
+                   ' Stop is pressed once the first keyword is in, while the task pauses 5 s after it.
+                   Dim Clock As New System.Windows.Forms.Timer With {.Interval = 100}
+                   Dim Stopped As Date
                    AddHandler Clock.Tick, Sub()
-                                              Clock.Stop()
                                               Dim Status As frmStatus = Application.OpenForms.OfType(Of frmStatus)().SingleOrDefault()
-                                              If Status Is Nothing Then Exit Sub
+                                              If Status Is Nothing OrElse Main.lstKeywordPopularity.Items.Count = 0 Then Exit Sub
+                                              Clock.Stop()
                                               Shown = Status.lblStatus.Text & " " & Status.lblProgress.Text
+                                              Stopped = Now
                                               Status.cmdStop.PerformClick()
                                           End Sub
                    Clock.Start()
-                   Dim Started As Date = Now
                    Main.cmdGetPopularity.PerformClick()
-                   Assert.InRange((Now - Started).TotalSeconds, 0, 4)
+                   Assert.InRange((Now - Stopped).TotalSeconds, 0, 4)
                    Assert.Equal("Getting Keyword Popularity 25%", Shown)
                    Assert.True(Main.Enabled)
                    Assert.Equal(1, Main.lstKeywordPopularity.Items.Count)
