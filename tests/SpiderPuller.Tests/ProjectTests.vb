@@ -37,7 +37,7 @@ Public Class ProjectTests
                                  NextStep(Wizard)
                                  Assert.Contains("garden", Wizard.lstKeywords.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
                                  Wizard.cmdBack.PerformClick()
-                                 Assert.Equal(0, Wizard.Controls.GetChildIndex(Wizard.pnlOutgoingLinks) - Wizard.Controls.GetChildIndex(Wizard.pnlOutgoingLinks))
+                                 Assert.Equal(0, Wizard.tbpNewProject.Controls.GetChildIndex(Wizard.pnlOutgoingLinks))
                                  NextStep(Wizard)
                                  NextStep(Wizard)
                                  Dim Competitors = Wizard.lstGlobalCompetitors.Items.Cast(Of ListViewItem).ToDictionary(Function(i) i.Text, Function(i) i.SubItems(1).Text)
@@ -89,7 +89,7 @@ Public Class ProjectTests
                                  Wizard.txtKeywords.Text = "seeds"
                                  Ui.AnswerMessage(DialogResult.OK)
                                  Wizard.cmdNext.PerformClick()
-                                 Assert.Equal(0, Wizard.Controls.GetChildIndex(Wizard.tbStartPage) * 0)
+                                 Assert.Equal(0, Wizard.tbpNewProject.Controls.GetChildIndex(Wizard.pnlSiteDetails))
                                  Assert.Equal(0, Wizard.lstLinks.Items.Count)
                                  Raise(Wizard.cmdCancelOpen, "Click")
                                  Return True

@@ -79,11 +79,6 @@ Public Module Ui
         Return If(Field Is Nothing, Box.Text, CStr(Field.GetValue(Box)))
     End Function
 
-    ''' <summary>Queues Action on the window thread, after what is already queued there.</summary>
-    Public Sub Post(ByVal Action As Action)
-        m_Invoker.BeginInvoke(Action)
-    End Sub
-
     ''' <summary>Pumps the window thread until Done holds, or fails after Seconds.</summary>
     Public Sub Await(ByVal Done As Func(Of Boolean), Optional ByVal Seconds As Integer = 60)
         Dim Limit As Date = Now.AddSeconds(Seconds)
