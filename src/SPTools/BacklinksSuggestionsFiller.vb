@@ -30,7 +30,7 @@ Public Class BacklinksSuggestionsFiller
         GetResults()
     End Sub
     Private Sub GetResults()
-        ' The stop flag is checked only here, between keyword searches.
+        ' The stop flag is checked here, between keyword searches, and between competitors.
         If m_Stop = True Then
             RaiseEvent Status("Done", "")
             Exit Sub
@@ -70,7 +70,7 @@ Public Class BacklinksSuggestionsFiller
         GetResults()
     End Sub
     Private Sub GetBacklinks()
-        If m_Target.Items.Count >= m_Limit Then
+        If m_Target.Items.Count >= m_Limit Or m_Stop Then
             RaiseEvent Progress(100)
             RaiseEvent Status("Done", "")
             Exit Sub
@@ -86,6 +86,7 @@ Public Class BacklinksSuggestionsFiller
             ' A new filler per competitor avoids stacking handlers. All of them share m_Target and
             ' m_Limit, so the limit caps the combined total.
             Dim oGoogleFiller As New GoogleBackLinkFiller
+            m_GoogleFiller = oGoogleFiller
             AddHandler oGoogleFiller.Status, AddressOf Me.GoogleStatus
             oGoogleFiller.Fill(CStr(m_FinalList.Item(m_CurrentLink)), m_Target, m_Limit)
             SetProgress()
@@ -110,8 +111,10 @@ Public Class BacklinksSuggestionsFiller
             RaiseEvent Progress(CDec(Math.Round(50 + (((m_CurrentLink + 1) / m_FinalList.Count) * 50), 2)))
         End If
     End Sub
+    Private m_GoogleFiller As GoogleBackLinkFiller
     Public Sub Cancel()
         m_Stop = True
+        If m_GoogleFiller IsNot Nothing Then m_GoogleFiller.Cancel()
     End Sub
 End Class
 End Namespace

@@ -201,10 +201,11 @@ Namespace SPTools
 #End Region
 
         ''' <summary>
-        ''' Sets the flag read by GetResults and GetKeywords. DataArrival does not read it.
+        ''' Sets the flag read by GetResults and GetKeywords, and stops the popularity phase. DataArrival
+        ''' does not read it.
         ''' </summary>
         Public Sub Cancel()
-            ObjPopCompFiller = Nothing
+            If ObjPopCompFiller IsNot Nothing Then ObjPopCompFiller.Cancel()
             m_Stop = True
         End Sub
 

@@ -153,7 +153,7 @@ Namespace SPTools
         Public Sub Cancel()
             m_Stop = True
             ObjSandbox = Nothing
-            ObjPopCompFiller = Nothing
+            If ObjPopCompFiller IsNot Nothing Then ObjPopCompFiller.Cancel()
             RaiseEvent Status("Done", "")
         End Sub
     End Class

@@ -83,6 +83,40 @@ Public Class KeywordManagerTests
     End Sub
 
     <Fact>
+    Public Sub GoogleSuggestionsStoppedInThePopularityPhaseAddNoMoreRowsAndTheNextTaskShowsItsDialog()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenExample()
+                   SetKeywords(Main, "herb")
+                   Main.mnuToolsKMGoogle.PerformClick()
+                   Main.txtLimitGoogle.Text = "2"
+                   ' Stop is pressed once the first row is in, while the popularity phase pauses after it.
+                   Dim Clock As New System.Windows.Forms.Timer With {.Interval = 100}
+                   AddHandler Clock.Tick, Sub()
+                                              Dim Status As frmStatus = Application.OpenForms.OfType(Of frmStatus)().SingleOrDefault()
+                                              If Status Is Nothing OrElse Main.lstGoogleKeywords.Items.Count = 0 Then Exit Sub
+                                              Clock.Stop()
+                                              Assert.Equal("Getting Keyword Popularity", Status.lblStatus.Text)
+                                              Status.cmdStop.PerformClick()
+                                          End Sub
+                   Clock.Start()
+                   Main.cmdSuggestGoogle.PerformClick()
+                   Dim Later As Date = Now.AddSeconds(8)
+                   Ui.Await(Function() Now > Later)
+                   Assert.Equal(1, Main.lstGoogleKeywords.Items.Count)
+
+                   Dim Shown As Boolean = False
+                   Dim Watch As New System.Windows.Forms.Timer With {.Interval = 100}
+                   AddHandler Watch.Tick, Sub() Shown = Shown Or Application.OpenForms.OfType(Of frmStatus)().Any(Function(f) f.Visible)
+                   Watch.Start()
+                   Main.mnuToolsKMKeywordPopularity.PerformClick()
+                   Main.cmdGetPopularity.PerformClick()
+                   Watch.Stop()
+                   Assert.True(Shown)
+                   Assert.Equal(New String() {"400", "3"}, Rows(Main.lstKeywordPopularity)("herb"))
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub GoogleSuggestionsForAKeywordTheWebLacksEndWithAnEmptyList()
         Ui.Run(Sub()
                    Dim Main As frmMain = OpenExample()

@@ -63,4 +63,25 @@ Public Class RankBacklinksTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub BacklinksSuggestionsStoppedWhileGettingBacklinksAddNoMoreRows()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenExample()
+                   Main.mnuToolsBMSuggestions.PerformClick()
+                   Dim Status As frmStatus = GetType(frmMain).GetField("m_StatusForm", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Main)
+                   Dim AtStop As Integer = -1
+                   ' The task runs without a pause, so Stop is pressed as the first competitor's backlinks are asked for.
+                   AddHandler Status.lblStatus.TextChanged, Sub()
+                                                                If AtStop >= 0 OrElse Status.lblStatus.Text <> "Getting Google Backlinks" Then Exit Sub
+                                                                AtStop = Main.lstBacklinksSuggestions.Items.Count
+                                                                Status.cmdStop.PerformClick()
+                                                            End Sub
+                   Main.cmdBacklinksSuggestions.PerformClick()
+                   Dim Later As Date = Now.AddSeconds(3)
+                   Ui.Await(Function() Now > Later)
+                   Assert.Equal(0, AtStop)
+                   Assert.Equal(0, Main.lstBacklinksSuggestions.Items.Count)
+               End Sub)
+    End Sub
+
 End Class
