@@ -82,6 +82,8 @@ Partial Public Class frmMain
                 pnlCompetitorsManager.BringToFront()
                 tbCompetitorsManager.SelectedTab = tbpMyCompetitors
         End Select
+        ' Showing a section changes no tab, so the lists of the tab it shows are laid out here.
+        TabShown(pnlProjectDetails.Controls(0).Controls.OfType(Of TabControl).Single(), e)
 
 
     End Sub
@@ -141,6 +143,11 @@ Partial Public Class frmMain
 
         pnlProjectDetails.Visible = False
         mnuTools.Visible = False
+        ' The sections' controls are anchored to fill them, so they need no scrolling; on Mono a scroll
+        ' bar that shows while the window shrinks stays, and the anchored controls then overshoot.
+        For Each Scrolled As Panel In {pnlProjectDetails, pnlSiteManager, pnlRankManager, pnlBacklinksManager, pnlCompetitorsManager}
+            Scrolled.AutoScroll = False
+        Next
 
         mnuFileSave.Enabled = False
         mnuFileClose.Enabled = False

@@ -85,32 +85,72 @@ Public Class MainWindowTests
                End Sub)
     End Sub
 
+    ''' <summary>Clicks each navigator label in turn, Rounds times.</summary>
+    Private Sub ShowSections(ByVal Main As frmMain, ByVal Rounds As Integer)
+        For Round As Integer = 1 To Rounds
+            For Each Label As Label In {Main.lblKeywordManager, Main.lblRankManager, Main.lblBacklinksManager, Main.lblCompetitorsManager, Main.lblSiteManager}
+                Raise(Label, "Click")
+                Application.DoEvents()
+            Next
+        Next
+    End Sub
+
+    ''' <summary>Fails unless the header row of List is drawn (in the control colour, not the list's background).</summary>
+    Private Sub AssertHeaderShown(ByVal List As ListView)
+        Dim Painted As Date = Now.AddSeconds(1)
+        Ui.Await(Function() Now > Painted)
+        Dim Strip As Rectangle = List.RectangleToScreen(New Rectangle(0, 4, List.ClientSize.Width \ 2, 8))
+        Using Shot As New Bitmap(Strip.Width, Strip.Height), Screen As Graphics = Graphics.FromImage(Shot)
+            Screen.CopyFromScreen(Strip.Location, Point.Empty, Strip.Size)
+            Dim Background As Integer = Enumerable.Range(0, Shot.Width).Count(Function(x) Shot.GetPixel(x, 4).ToArgb() = List.BackColor.ToArgb())
+            Assert.InRange(Background, 0, Shot.Width \ 2)
+        End Using
+    End Sub
+
     <Fact>
-    Public Sub TabPagesKeepTheirControlsInsideAndHiddenListsTheirHeaders()
+    Public Sub SectionsKeepTheirSizeAndPagesTheirControlsAndListsShowTheirHeaders()
         Ui.Run(Sub()
-                   Dim Main As frmMain = OpenExample()
+                   OpenExampleFile()
+                   Dim Main As New frmMain
+                   Ui.Answer(Function(f)
+                                 Dim Wizard As frmNew = f
+                                 Wizard.tbStartPage.SelectedTab = Wizard.tbpOpenExisting
+                                 Wizard.lstProjects.Items.Cast(Of ListViewItem).First(Function(i) i.Text = "gardenseeds.example").Selected = True
+                                 Wizard.cmdOpen.PerformClick()
+                                 Return True
+                             End Function)
+                   Main.Show()
+                   Raise(Main.lblRankManager, "Click")
+                   AssertHeaderShown(Main.lstMSNRank)
                    Main.mnuToolsKMKeywordPopularity.PerformClick()
                    Main.lstKeywordPopularity.Items.Add("seeds")
                    Main.mnuToolsKMMyKeywords.PerformClick()
                    Main.LoadProject(OpenExampleFile())
                    Main.mnuToolsKMKeywordPopularity.PerformClick()
-                   Dim Painted As Date = Now.AddSeconds(1)
-                   Ui.Await(Function() Now > Painted)
-                   ' The header row is drawn in the control colour; without it the list's background shows.
-                   Dim List As ListView = Main.lstKeywordPopularity
-                   Dim Strip As Rectangle = List.RectangleToScreen(New Rectangle(0, 4, List.ClientSize.Width \ 2, 8))
-                   Using Shot As New Bitmap(Strip.Width, Strip.Height), Screen As Graphics = Graphics.FromImage(Shot)
-                       Screen.CopyFromScreen(Strip.Location, Point.Empty, Strip.Size)
-                       Dim Background As Integer = Enumerable.Range(0, Shot.Width).Count(Function(x) Shot.GetPixel(x, 4).ToArgb() = List.BackColor.ToArgb())
-                       Assert.InRange(Background, 0, Shot.Width \ 2)
-                   End Using
+                   AssertHeaderShown(Main.lstKeywordPopularity)
 
+                   Dim Tabs As TabControl() = {Main.tbSiteManager, Main.tbKeywordManager, Main.tbRankManager, Main.tbBacklinksManager, Main.tbCompetitorsManager}
                    Main.WindowState = FormWindowState.Normal
-                   Main.Size = New Size(900, 700)
-                   Main.mnuToolsKMGoogle.PerformClick()
-                   Dim Page As Rectangle = Main.tbpGoogleSuggestions.ClientRectangle
-                   Assert.True(Page.Contains(Main.cmdAddGoogleKeywords.Bounds), Main.cmdAddGoogleKeywords.Bounds.ToString() & " in " & Page.ToString())
-                   Assert.True(Page.Contains(Main.lstGoogleKeywords.Bounds), Main.lstGoogleKeywords.Bounds.ToString() & " in " & Page.ToString())
+                   For Each Size As Size In {New Size(1280, 1000), New Size(1030, 750), New Size(900, 700), New Size(1030, 750)}
+                       Main.Size = Size
+                       Application.DoEvents()
+                       Dim Shown As Rectangle() = Tabs.Select(Function(t) t.Bounds).ToArray()
+                       ShowSections(Main, 3)
+                       Assert.Equal(Shown, Tabs.Select(Function(t) t.Bounds).ToArray())
+                       For Each Tab As TabControl In Tabs
+                           Assert.Equal(Main.pnlNavigator.Right, Tab.Parent.Left)
+                           Assert.Equal(Main.pnlProjectDetails.ClientSize.Width, Tab.Parent.Right)
+                           Assert.True(Tab.Parent.ClientRectangle.Contains(Tab.Bounds), Tab.Name & " " & Tab.Bounds.ToString())
+                           ' At the designed size and above, every control lies inside its page.
+                           If Size.Width < 1030 Then Continue For
+                           For Each Page As TabPage In Tab.TabPages
+                               Tab.SelectedTab = Page
+                               For Each Item As Control In Page.Controls
+                                   Assert.True(Page.ClientRectangle.Contains(Item.Bounds), Item.Name & " " & Item.Bounds.ToString() & " in " & Page.ClientRectangle.ToString())
+                               Next
+                           Next
+                       Next
+                   Next
                End Sub)
     End Sub
 
