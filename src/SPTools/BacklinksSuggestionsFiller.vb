@@ -17,6 +17,8 @@ Public Class BacklinksSuggestionsFiller
     Private m_FinalList As New ArrayList
     Private m_Limit As Integer
     Private m_GoogleDone, m_YahooDone, m_MSNDone As Boolean
+    ''' <summary>The filler of the competitor whose backlinks are being fetched, so Cancel can stop it.</summary>
+    Private m_GoogleFiller As GoogleBackLinkFiller
     Public Sub Fill(ByVal Keywords As String, ByRef TargetList As ListView, Optional ByVal Limit As Integer = 10)
         m_Target = TargetList
         ' Only the list is cleared. The keyword index, the link index and the competitor list keep
@@ -111,7 +113,6 @@ Public Class BacklinksSuggestionsFiller
             RaiseEvent Progress(CDec(Math.Round(50 + (((m_CurrentLink + 1) / m_FinalList.Count) * 50), 2)))
         End If
     End Sub
-    Private m_GoogleFiller As GoogleBackLinkFiller
     Public Sub Cancel()
         m_Stop = True
         If m_GoogleFiller IsNot Nothing Then m_GoogleFiller.Cancel()

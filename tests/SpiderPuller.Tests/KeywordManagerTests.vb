@@ -90,15 +90,8 @@ Public Class KeywordManagerTests
                    Main.mnuToolsKMGoogle.PerformClick()
                    Main.txtLimitGoogle.Text = "2"
                    ' Stop is pressed once the first row is in, while the popularity phase pauses after it.
-                   Dim Clock As New System.Windows.Forms.Timer With {.Interval = 100}
-                   AddHandler Clock.Tick, Sub()
-                                              Dim Status As frmStatus = Application.OpenForms.OfType(Of frmStatus)().SingleOrDefault()
-                                              If Status Is Nothing OrElse Main.lstGoogleKeywords.Items.Count = 0 Then Exit Sub
-                                              Clock.Stop()
-                                              Assert.Equal("Getting Keyword Popularity", Status.lblStatus.Text)
-                                              Status.cmdStop.PerformClick()
-                                          End Sub
-                   Clock.Start()
+                   StopWhen(Function() Main.lstGoogleKeywords.Items.Count > 0,
+                            Sub(Status) Assert.Equal("Getting Keyword Popularity", Status.lblStatus.Text))
                    Main.cmdSuggestGoogle.PerformClick()
                    Dim Later As Date = Now.AddSeconds(8)
                    Ui.Await(Function() Now > Later)

@@ -65,17 +65,12 @@ Public Class MainWindowTests
                    Dim Shown As String = ""
                    Main.mnuToolsKMKeywordPopularity.PerformClick()
                    ' Stop is pressed once the first keyword is in, while the task pauses 5 s after it.
-                   Dim Clock As New System.Windows.Forms.Timer With {.Interval = 100}
                    Dim Stopped As Date
-                   AddHandler Clock.Tick, Sub()
-                                              Dim Status As frmStatus = Application.OpenForms.OfType(Of frmStatus)().SingleOrDefault()
-                                              If Status Is Nothing OrElse Main.lstKeywordPopularity.Items.Count = 0 Then Exit Sub
-                                              Clock.Stop()
-                                              Shown = Status.lblStatus.Text & " " & Status.lblProgress.Text
-                                              Stopped = Now
-                                              Status.cmdStop.PerformClick()
-                                          End Sub
-                   Clock.Start()
+                   StopWhen(Function() Main.lstKeywordPopularity.Items.Count > 0,
+                            Sub(Status)
+                                Shown = Status.lblStatus.Text & " " & Status.lblProgress.Text
+                                Stopped = Now
+                            End Sub)
                    Main.cmdGetPopularity.PerformClick()
                    Assert.InRange((Now - Stopped).TotalSeconds, 0, 4)
                    Assert.Equal("Getting Keyword Popularity 25%", Shown)

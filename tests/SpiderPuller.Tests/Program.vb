@@ -43,6 +43,20 @@ Public Module Program
         Return Main
     End Function
 
+    ''' <summary>Presses Stop in the status dialog at the first tick (every 100 ms) where it is open and Ready
+    ''' holds, after handing the dialog to Check.</summary>
+    Public Sub StopWhen(ByVal Ready As Func(Of Boolean), ByVal Check As Action(Of frmStatus))
+        Dim Clock As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler Clock.Tick, Sub()
+                                   Dim Status As frmStatus = Application.OpenForms.OfType(Of frmStatus)().SingleOrDefault()
+                                   If Status Is Nothing OrElse Not Ready() Then Exit Sub
+                                   Clock.Stop()
+                                   Check(Status)
+                                   Status.cmdStop.PerformClick()
+                               End Sub
+        Clock.Start()
+    End Sub
+
     ''' <summary>Raises a control's Click, MouseEnter or another protected On... event.</summary>
     Public Sub Raise(ByVal Target As Control, ByVal EventName As String, Optional ByVal Args As EventArgs = Nothing)
         Target.GetType().GetMethod("On" & EventName, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {If(Args, EventArgs.Empty).GetType()}, Nothing).Invoke(Target, {If(Args, EventArgs.Empty)})
