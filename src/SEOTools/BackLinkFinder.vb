@@ -157,9 +157,9 @@ Public Class GoogleBackLinkFinder
             m_BackLinks.Add(BackLink)
         End If
 
-        ' Each visited page adds exactly one entry, found or not, so the count here equals m_Index
-        ' and this step covers 50 to 100. For example, m_Index 4 gives 50 + 3/4 * 50 = 87.5.
-        RaiseEvent Progress(Math.Round((50 + ((m_Index - 1) / m_BackLinks.Count * 50)), 2))
+        ' m_Index pages of the list are checked now, so this step covers 50 to 100. For example,
+        ' 3 of 4 pages gives 50 + 3/4 * 50 = 87.5.
+        RaiseEvent Progress(Math.Round((50 + (m_Index / m_TmpList.Count * 50)), 2))
 
         ' Re-entering ParseLinks moves on to the next page, so pages are checked one at a time,
         ' each started only after the previous download arrives.
@@ -212,11 +212,11 @@ Public Class GoogleBackLinkFinder
                 Exit Sub
             End If
 
-            ' An empty page ends the search and passes the empty page list, not the links
+            ' An empty page, or an offset past the reported total, ends the search with the links
             ' collected so far.
-            If LinkList.Count = 0 Then
+            If LinkList.Count = 0 Or Count <= m_Start Then
                 RaiseEvent Progress(100)
-                RaiseEvent BackLinks(m_URL, LinkList, Count)
+                RaiseEvent BackLinks(m_URL, m_BackLinks, Count)
                 Exit Sub
             End If
 
@@ -226,10 +226,10 @@ Public Class GoogleBackLinkFinder
 
                     Dim LastIndex As Integer
 
-                    ' Takes at most LinkCount items from this page. For example, with LinkCount 5
-                    ' and a 10-item page, only items 0 to 4 are added.
-                    If LinkList.Count > m_LinkCount Then
-                        LastIndex = m_LinkCount - 1
+                    ' Takes items from this page until LinkCount are collected in all. For example,
+                    ' with LinkCount 5 and a 10-item page, only items 0 to 4 are added.
+                    If LinkList.Count > m_LinkCount - m_BackLinks.Count Then
+                        LastIndex = m_LinkCount - m_BackLinks.Count - 1
                     Else
                         LastIndex = LinkList.Count - 1
                     End If
@@ -406,7 +406,7 @@ Public Class YahooBackLinkFinder
 
         ' Same split as the deep search bar: each visited page adds one entry, so this covers 50
         ' to 100.
-        RaiseEvent Progress(Math.Round((50 + ((m_Index - 1) / m_BackLinks.Count * 50)), 2))
+        RaiseEvent Progress(Math.Round((50 + (m_Index / m_TmpList.Count * 50)), 2))
 
         ParseLinks(m_URL, m_TmpList, m_Count)
 
@@ -454,9 +454,9 @@ Public Class YahooBackLinkFinder
                 Exit Sub
             End If
 
-            If LinkList.Count = 0 Then
+            If LinkList.Count = 0 Or Count <= m_Start Then
                 RaiseEvent Progress(100)
-                RaiseEvent BackLinks(m_URL, LinkList, Count)
+                RaiseEvent BackLinks(m_URL, m_BackLinks, Count)
                 Exit Sub
             End If
 
@@ -466,8 +466,8 @@ Public Class YahooBackLinkFinder
 
                     Dim LastIndex As Integer
 
-                    If LinkList.Count > m_LinkCount Then
-                        LastIndex = m_LinkCount - 1
+                    If LinkList.Count > m_LinkCount - m_BackLinks.Count Then
+                        LastIndex = m_LinkCount - m_BackLinks.Count - 1
                     Else
                         LastIndex = LinkList.Count - 1
                     End If

@@ -120,9 +120,9 @@ Namespace SEOTools
                 m_BackLinks.Add(ObjbackLink)
             End If
 
-            ' In deep mode m_BackLinks holds one entry per checked page. With m_Index 3 and 3
-            ' entries, this gives 50 + (2 / 3) * 50 = 83.33.
-            RaiseEvent Progress(Math.Round(50 + (((m_Index - 1) / m_BackLinks.Count) * 50), 2))
+            ' m_Index pages of the list are checked now. With 2 of 20 pages, this gives
+            ' 50 + (2 / 20) * 50 = 55.
+            RaiseEvent Progress(Math.Round(50 + ((m_Index / m_TmpList.Count) * 50), 2))
             ' This moves on to the next page. The chain ends when m_Index reaches LinkList.Count.
             ParseLinks(m_URL, m_TmpList, m_Count)
         End Sub
@@ -156,15 +156,17 @@ Namespace SEOTools
             Private Sub Results(ByVal Keyword As String, ByVal Count As Long, ByVal LinkList As ArrayList)
                 If m_Stop = True Then
                     RaiseEvent BackLinks(m_URL, m_BackLinks, Count)
-                ElseIf LinkList.Count = 0 Then
+                ElseIf LinkList.Count = 0 Or Count <= m_Start Then
+                    ' An empty page, or an offset past the reported total, ends the search with the
+                    ' links collected so far.
                     RaiseEvent Progress(100)
-                    RaiseEvent BackLinks(m_URL, LinkList, Count)
-                ElseIf Count > m_Start Then
+                    RaiseEvent BackLinks(m_URL, m_BackLinks, Count)
+                Else
                     If m_BackLinks.Count < m_LinkCount Then
                         Dim LastIndex As Integer
-                        ' At most m_LinkCount items are taken from one results page.
-                        If LinkList.Count > m_LinkCount Then
-                            LastIndex = m_LinkCount - 1
+                        ' Items are taken from this page until m_LinkCount are collected in all.
+                        If LinkList.Count > m_LinkCount - m_BackLinks.Count Then
+                            LastIndex = m_LinkCount - m_BackLinks.Count - 1
                         Else
                             LastIndex = LinkList.Count - 1
                         End If
