@@ -194,9 +194,9 @@ Namespace SEOBase
                 For Each m In AMatches
                     amatch = Regex.Match(m.Value, "alt\s*=\s*(?:(?:\""(?<val>[^\""]*)\"")|(?<val>[^>\s]*))", RegexOptions.IgnoreCase)
                     ' Escaped so the tag is matched literally. Every identical copy of the tag is
-                    ' replaced by the alt text.
+                    ' replaced by the alt text, taken literally too ($ included).
                     muster = Regex.Escape(m.Value)
-                    Data = Regex.Replace(Data, muster, amatch.Groups("val").ToString)
+                    Data = Regex.Replace(Data, muster, amatch.Groups("val").ToString.Replace("$", "$$"))
                 Next
             End If
             ' Scripts go before the general tag strip, which would otherwise leave their code

@@ -17,6 +17,8 @@ Public Class GoogleFetch
                            Optional ByVal Start As String = "")
         URL = "http://www.google.com/search?hl=en&q=" & Keyword
         If Start <> "" Then URL = URL & "&start=" & Start
+        ' Removed first, so a call on a reused instance parses each page once.
+        RemoveHandler DataArrival, AddressOf Parse
         AddHandler DataArrival, AddressOf Parse
 
         m_Keyword = Keyword

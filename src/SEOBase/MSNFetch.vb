@@ -14,6 +14,8 @@ Public Class MSNFetch
         ' Start is the 'first' result offset. Keyword is appended as is.
         URL = "http://search.msn.com/results.aspx?FORM=MSNH&srch_type=0&q=" & Keyword
         If Start <> "" Then URL = URL & "&first=" & Start
+        ' Removed first, so a call on a reused instance parses each page once.
+        RemoveHandler DataArrival, AddressOf Parse
         AddHandler DataArrival, AddressOf Parse
 
         m_Keyword = Keyword

@@ -11,6 +11,8 @@ Namespace SEOBase
 
         Public Sub GetSuggestions(ByVal Keyword As String,  Optional ByVal Limit As Integer = 10)
             URL = "http://inventory.overture.com/d/searchinventory/suggestion/?term=" & Keyword
+            ' Removed first, so a call on a reused instance parses each page once.
+            RemoveHandler DataArrival, AddressOf Parse
             AddHandler DataArrival, AddressOf Parse
             m_Keyword = Keyword
             ' Limit 10 stops once 10 entries exist. Limit 0 raises an empty list at once.
@@ -48,7 +50,7 @@ Namespace SEOBase
 
 
 
-            Data.Substring(x)
+            Data = Data.Substring(x)
 
             x = Data.IndexOf("search term") + 11
             Data = Data.Substring(x)

@@ -10,6 +10,8 @@ Public Class SandBoxFetch
 
     Public Sub GetSuggestions(ByVal Keyword As String, Optional ByVal Limit As Integer = 10)
         URL = "https://adwords.google.com/select/KeywordSandbox?wizard_name=keywordsandbox_wizard&save=save&language=*&country=*&keywords=" & Keyword
+        ' Removed first, so a call on a reused instance parses each page once.
+        RemoveHandler DataArrival, AddressOf Parse
         AddHandler DataArrival, AddressOf Parse
         m_Keyword = Keyword
         m_Limit = Limit - 1
@@ -34,10 +36,7 @@ Public Class SandBoxFetch
             lmatches = Regex.Matches(matches(i).Value, "<li(.*?)>(.*?)</li>", RegexOptions.IgnoreCase)
             For Each lmatch In lmatches
                 ' The limit counts only direct suggestions, so similar ones are not capped by it.
-                If SuggestionList.Count > m_Limit Then
-                    RaiseEvent KeywordList(SuggestionList, SimilarSuggestions)
-                    Exit Sub
-                End If
+                If i = 0 And SuggestionList.Count > m_Limit Then Exit For
                 tkeyword = Regex.Replace(lmatch.Value, "<(.*?)>", "")
                 tkeyword = tkeyword.Trim
                 If i = 0 Then

@@ -14,6 +14,8 @@ Public Class YahooFetch
         ' Start is the 'b' result offset. Keyword is appended as is.
         URL = "http://search.yahoo.com/search?p=" & Keyword
         If Start <> "" Then URL = URL & "&b=" & Start
+        ' Removed first, so a call on a reused instance parses each page once.
+        RemoveHandler DataArrival, AddressOf Parse
         AddHandler DataArrival, AddressOf Parse
 
         m_Keyword = Keyword

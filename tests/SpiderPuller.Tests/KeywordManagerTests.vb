@@ -77,7 +77,8 @@ Public Class KeywordManagerTests
                    Main.txtLimitGoogle.Text = "2"
                    Main.cmdSuggestGoogle.PerformClick()
                    Dim Found = Rows(Main.lstGoogleKeywords)
-                   Assert.Equal(New String() {"herb", "herb seeds"}, Found.Keys.ToArray())
+                   ' The limit takes two direct suggestions; the similar ones follow it.
+                   Assert.Equal(New String() {"herb", "herb seeds", "seeds", "home"}, Found.Keys.ToArray())
                    Assert.Equal(New String() {"400", "3"}, Found("herb seeds"))
                End Sub)
     End Sub
