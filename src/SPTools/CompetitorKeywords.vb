@@ -108,10 +108,10 @@ Namespace SPTools
 
             For X As Integer = 0 To Keywords.Length - 1
                 Keywords(X) = Keywords(X).Trim
-                ' This is checked before each add with >, so up to Limit + 1 keywords are kept.
-                ' With Limit 10, 11 are kept and the handoff comes at the next candidate.
-                ' Remaining links are then not fetched.
-                If m_FinalList.Count > m_Limit Then
+                ' This is checked before each add, so up to Limit keywords are kept. With Limit
+                ' 10, the handoff comes at the next candidate after the tenth. Remaining links
+                ' are then not fetched.
+                If m_FinalList.Count >= m_Limit Then
                     SetProgress()
                     GetOverture()
                     Exit Sub

@@ -80,7 +80,7 @@ StopLoop2:
     End Sub
     Public Sub Cancel()
         m_Stop = True
-        m_Filler.Cancel()
+        If m_Filler IsNot Nothing Then m_Filler.Cancel()
     End Sub
     Private Sub FillBacklinks()
         If m_Stop Then
@@ -117,8 +117,8 @@ StopLoop2:
         End If
     End Sub
     Private Sub SetProgress()
-        ' / divides as floating point. With 5 rows, finishing index 2 reports 2 / 5 * 100 = 40.
-        RaiseEvent Progress(Math.Round((m_CurrentNode / m_NodesList.Count) * 100, 2))
+        ' / divides as floating point. With 5 rows, finishing index 2 reports 3 / 5 * 100 = 60.
+        RaiseEvent Progress(Math.Round(((m_CurrentNode + 1) / m_NodesList.Count) * 100, 2))
     End Sub
     ''' <summary>
     ''' Fetches backlink totals for one row from Google, Yahoo and MSN at once, and raises Done only
@@ -163,21 +163,21 @@ StopLoop2:
         End Sub
         Private Sub YahooBacklinksArrival(ByVal URL As String, ByVal BackLinks As System.Collections.ArrayList, ByVal TotalBacklinks As Long)
             m_YahooDone = True
-            ' Done fires only when all three totals have arrived. The total is written after it.
-            If m_YahooDone And m_GoogleDone And m_MSNDone Then RaiseEvent Status("Done", "")
+            ' Done fires only when all three totals have arrived. The total is written before it.
             m_Target.SubItems.Item(2).Text = CStr(TotalBacklinks)
+            If m_YahooDone And m_GoogleDone And m_MSNDone Then RaiseEvent Status("Done", "")
         End Sub
         Private Sub MSNBacklinksArrival(ByVal URL As String, ByVal BackLinks As System.Collections.ArrayList, ByVal TotalBacklinks As Long)
 
             m_MSNDone = True
-            If m_YahooDone And m_GoogleDone And m_MSNDone Then RaiseEvent Status("Done", "")
             m_Target.SubItems.Item(3).Text = CStr(TotalBacklinks)
+            If m_YahooDone And m_GoogleDone And m_MSNDone Then RaiseEvent Status("Done", "")
 
         End Sub
         Private Sub GoogleBacklinksArrival(ByVal URL As String, ByVal BackLinks As System.Collections.ArrayList, ByVal TotalBacklinks As Long)
             m_GoogleDone = True
-            If m_YahooDone And m_GoogleDone And m_MSNDone Then RaiseEvent Status("Done", "")
             m_Target.SubItems.Item(1).Text = CStr(TotalBacklinks)
+            If m_YahooDone And m_GoogleDone And m_MSNDone Then RaiseEvent Status("Done", "")
 
 
         End Sub

@@ -67,7 +67,7 @@ Namespace SPTools
 
                 RaiseEvent Status("Analyzing Data", "Getting Occurrence of " & m_Keyword & " in Body")
 
-                i = Count.GetOccurance(Data, m_Keyword)
+                i = Count.GetOccurance(BodyStr, m_Keyword)
                 m_Target.Items.Add(CStr(i))
 
                 j = 0
@@ -219,10 +219,12 @@ Namespace SPTools
         End Sub
         ''' <summary>
         ''' Cancel takes effect at the next keyword or status check. A fetch already in progress is
-        ''' not aborted by this class.
+        ''' not aborted by this class. Done is raised at once, as a run with nothing to fetch has
+        ''' already ended.
         ''' </summary>
         Public Sub Cancel()
             m_Stop = True
+            RaiseEvent Status("Done", "")
         End Sub
         Private Sub FillOccurrence()
             If m_Stop Then
@@ -255,9 +257,9 @@ Namespace SPTools
             End If
         End Sub
         Private Sub SetProgress()
-            ' m_CurrentNode is the index just finished, so with 4 entries this reports 0, 25, 50
-            ' and 75. VB's / operator divides as floating point.
-            RaiseEvent Progress(CDec(Math.Round(m_CurrentNode / m_NodesList.Count * 100, 2)))
+            ' m_CurrentNode is the index just finished, so with 4 entries this reports 25, 50, 75
+            ' and 100. VB's / operator divides as floating point.
+            RaiseEvent Progress(CDec(Math.Round((m_CurrentNode + 1) / m_NodesList.Count * 100, 2)))
         End Sub
     End Class
 End Namespace

@@ -134,9 +134,14 @@ StopLoop2:
         FillRank()
 
     End Sub
+    ''' <summary>
+    ''' Ends the run at once: a cancelled rank finder reports nothing more, and with no entry queued
+    ''' there is no filler to cancel.
+    ''' </summary>
     Public Sub Cancel()
         m_Stop = True
-        m_Filler.Cancel()
+        If m_Filler IsNot Nothing Then m_Filler.Cancel()
+        RaiseEvent Status("Done", "")
     End Sub
     Private Sub FillRank()
         If m_Stop Then
@@ -175,8 +180,8 @@ StopLoop2:
     End Sub
     Private Sub SetProgress()
         ' m_CurrentNode is the entry just finished, and / divides as floating point. Finishing
-        ' index 3 of 8 reports 3 / 8 * 100 = 37.5.
-        RaiseEvent Progress(Math.Round((m_CurrentNode / m_NodesList.Count) * 100, 2))
+        ' index 3 of 8 reports 4 / 8 * 100 = 50.
+        RaiseEvent Progress(Math.Round(((m_CurrentNode + 1) / m_NodesList.Count) * 100, 2))
     End Sub
     ''' <summary>
     ''' Ranks one node for one keyword on Google, Yahoo and MSN at once, and raises Done only after
@@ -229,23 +234,22 @@ StopLoop2:
         End Sub
         Private Sub YahooRankArrival(ByVal URL As String, ByVal Keyword As String, ByVal Count As Long, ByVal Page As Integer, ByVal Rank As Integer)
             m_YahooDone = True
-            ' Done is raised before the cell is written. The handler starts the next entry first,
-            ' but this write still goes to this filler's own node.
-            If m_YahooDone And m_GoogleDone And m_MSNDone Then RaiseEvent Status("Done", "")
+            ' The cell is written before Done, so the entry is complete when the next one starts.
             m_Target.Items.Item(1).Text = Rank
+            If m_YahooDone And m_GoogleDone And m_MSNDone Then RaiseEvent Status("Done", "")
         End Sub
         Private Sub MSNRankArrival(ByVal URL As String, ByVal Keyword As String, ByVal Count As Long, ByVal Page As Integer, ByVal Rank As Integer)
 
             m_MSNDone = True
-            If m_YahooDone And m_GoogleDone And m_MSNDone Then RaiseEvent Status("Done", "")
             m_Target.Items.Item(2).Text = Rank
+            If m_YahooDone And m_GoogleDone And m_MSNDone Then RaiseEvent Status("Done", "")
         End Sub
         Private Sub GoogleRankArrival(ByVal URL As String, ByVal Keyword As String, ByVal Count As Long, ByVal Page As Integer, ByVal Rank As Integer)
 
 
             m_GoogleDone = True
-            If m_YahooDone And m_GoogleDone And m_MSNDone Then RaiseEvent Status("Done", "")
             m_Target.Items.Item(0).Text = Rank
+            If m_YahooDone And m_GoogleDone And m_MSNDone Then RaiseEvent Status("Done", "")
 
         End Sub
         Private Sub FetcherStatus(ByVal Message As String)

@@ -12,11 +12,12 @@ Public Class GoogleBackLinkFiller
     Private m_Stop As Boolean = False
     Private ObjFiller As New GoogleBackLinkFinder
     ''' <summary>
-    ''' Handlers are added on every call and never removed, so a reused instance handles each finder
-    ''' event once for every Fill made on it.
+    ''' A finder serves one search, so each Fill gets a new one with its own handlers, before the
+    ''' first status, on which a Stop may come.
     ''' </summary>
     Public Sub Fill(ByVal URL As String, ByRef TargetListview As ListView, _
     Optional ByVal Limit As Integer = 10, Optional ByVal DeepSearch As Boolean = False)
+        ObjFiller = New GoogleBackLinkFinder
         m_Target = TargetListview
         m_DeepSearch = DeepSearch
         m_Limit = Limit

@@ -13,7 +13,7 @@ Namespace SPTools
         Private m_URL As String
         Private m_Target As ListView
         ''' <summary>
-        ''' Starts at -1 so the first FillRank call moves to keyword 0. Fill does not reset it.
+        ''' Starts at -1 so the first FillRank call moves to keyword 0. Fill sets it back.
         ''' </summary>
         Private m_Current As Integer = -1
         Private m_Stop As Boolean = False
@@ -29,6 +29,8 @@ Namespace SPTools
             m_URL = URL
             m_Target = lstTarget
             lstTarget.Items.Clear()
+            m_Current = -1
+            m_Stop = False
             FillRank()
         End Sub
 
@@ -66,11 +68,11 @@ Namespace SPTools
         End Sub
         Private Sub GetProgress(ByVal Progress As Decimal)
             ' Each keyword owns an equal slice of 0-100. With 4 keywords, the second (m_Current 1)
-            ' at 50 reports 25 + 12.5 = 37.5. An inner 100 reports 25.
+            ' at 50 reports 25 + 12.5 = 37.5. An inner 100 reports 50.
             If Progress <> 100 Then
                 RaiseEvent Progress(Math.Round(m_Current / m_Keywords.Length * 100 + Progress / m_Keywords.Length, 2))
             Else
-                RaiseEvent Progress(Math.Round(m_Current / m_Keywords.Length * 100, 2))
+                RaiseEvent Progress(Math.Round((m_Current + 1) / m_Keywords.Length * 100, 2))
             End If
         End Sub
         ''' <summary>

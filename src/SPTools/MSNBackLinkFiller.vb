@@ -12,11 +12,12 @@ Public Class MSNBackLinkFiller
     Private ObjFiller As New MSNBackLinkFinder
     Public Sub Fill(ByVal URL As String, ByRef TargetListview As ListView, _
     Optional ByVal Limit As Integer = 10, Optional ByVal DeepSearch As Boolean = False)
+        ' A finder serves one search, so each Fill gets a new one, before any status a Stop may follow.
+        ObjFiller = New MSNBackLinkFinder
         m_Target = TargetListview
         m_DeepSearch = DeepSearch
         m_Limit = Limit
         RaiseEvent Status("Getting MSN Backlinks", "Getting Backlinks for " & URL)
-        ' Each call adds a fresh set of handlers, so a second Fill on this instance stacks them.
         AddHandler ObjFiller.BackLinkList, AddressOf Me.Backlinks
         AddHandler ObjFiller.Status, AddressOf Me.GetStatus
         AddHandler ObjFiller.Progress, AddressOf Me.GetProgress

@@ -13,7 +13,7 @@ Namespace SPTools
         Private m_URL As String
         Private m_Target As ListView
         ''' <summary>
-        ''' Set to -1 so the first FillRank call lands on keyword 0. Fill leaves it unchanged.
+        ''' Set to -1 so the first FillRank call lands on keyword 0. Fill sets it back.
         ''' </summary>
         Private m_Current As Integer = -1
         Private m_Stop As Boolean = False
@@ -29,6 +29,8 @@ Namespace SPTools
             m_URL = URL
             m_Target = lstTarget
             lstTarget.Items.Clear()
+            m_Current = -1
+            m_Stop = False
             FillRank()
         End Sub
 
@@ -66,11 +68,11 @@ Namespace SPTools
         End Sub
         Private Sub GetProgress(ByVal Progress As Decimal)
             ' Every keyword owns an equal share of 0-100. With 5 keywords, the third (m_Current 2)
-            ' at 50 gives 40 + 10 = 50. An inner 100 gives 40.
+            ' at 50 gives 40 + 10 = 50. An inner 100 gives 60.
             If Progress <> 100 Then
                 RaiseEvent Progress(Math.Round(m_Current / m_Keywords.Length * 100 + Progress / m_Keywords.Length, 2))
             Else
-                RaiseEvent Progress(Math.Round(m_Current / m_Keywords.Length * 100, 2))
+                RaiseEvent Progress(Math.Round((m_Current + 1) / m_Keywords.Length * 100, 2))
             End If
 
         End Sub

@@ -16,6 +16,7 @@ Namespace SPTools
             objFetcher.URL = URL
             m_Target = TargetList
             TargetList.Items.Clear()
+            m_Stop = False
             m_Deep = DeepReport
             ' Filter words are trimmed and later matched exactly, case included, against each
             ' term.
@@ -82,8 +83,8 @@ Namespace SPTools
             m_Words = Split(strWords, ",")
             Dim nPer As Decimal
             ' The loop stops at Length - 2 to skip that trailing empty element. With 50 terms (51
-            ' elements), nPer is 98 / 49 = 2, so progress runs from 0 to 98.
-            nPer = 98 / (m_Words.Length - 2)
+            ' elements), nPer is 98 / 49 = 2, so progress runs from 0 to 98; one term shows 0.
+            nPer = 98 / Math.Max(m_Words.Length - 2, 1)
             For cnt As Integer = 0 To m_Words.Length - 2
                 RaiseEvent Progress(Math.Round(nPer * cnt))
                 ' Cancel is noticed only between terms. Rows already added stay in the list.
@@ -92,9 +93,8 @@ Namespace SPTools
                     Exit Sub
                 End If
                 RaiseEvent Status("Analyzing Data", "Getting Occurrence of " & m_Words(cnt) & " in Body")
-                ' Occurrences are counted in the whole downloaded text, not just the body that
-                ' nWordCount covers.
-                nOccurrence = objCounter.GetOccurance(data, m_Words(cnt))
+                ' Occurrences are counted in the body, the text that nWordCount covers.
+                nOccurrence = objCounter.GetOccurance(objExtractor.GetBody(data), m_Words(cnt))
                 objItem = New ListViewItem
                 bFilterFound = False
                 For Cnt2 As Integer = 0 To m_FilterWords.Length - 1

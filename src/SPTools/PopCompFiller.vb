@@ -18,6 +18,9 @@ Namespace SPTools
 
         Public Sub Fill(ByVal Keywords As String, ByRef lstTarget As ListView)
             m_Target = lstTarget
+            m_Current = -1
+            m_CurrentGoogle = -1
+            m_Stop = False
             m_Keywords = Split(Keywords, ",")
             For X As Integer = 0 To m_Keywords.Length - 1
                 m_Keywords(X) = m_Keywords(X).Trim()

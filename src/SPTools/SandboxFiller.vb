@@ -29,6 +29,9 @@ Namespace SPTools
         Public Sub Fill(ByVal Keywords As String, ByRef lstTarget As ListView, Optional ByVal Limit As Integer = 10)
             m_Target = lstTarget
             lstTarget.Items.Clear()
+            m_Current = -1
+            m_KeywordList.Clear()
+            m_FillingStarted = False
             m_Limit = Limit
             m_Keywords = Split(Keywords, ",")
             For X As Integer = 0 To m_Keywords.Length - 1

@@ -22,6 +22,7 @@ Public Class WordOccReport
         Next
         m_Target = TargetList
         TargetList.Items.Clear()
+        m_Stop = False
         RaiseEvent Status("Fetching Page", "Downloading  " & URL)
         ' DataArrival does all of the analysis, so the handler has to be attached before Fetch is
         ' called.
@@ -63,7 +64,7 @@ Public Class WordOccReport
                 Exit Sub
             End If
             RaiseEvent Status("Analyzing Data", "Getting Occurrence of " & m_Words(y) & " in Body")
-            TextOcc = Counter.GetOccurance(data, m_Words(y))
+            TextOcc = Counter.GetOccurance(Extractor.GetBody(data, True, True, 0, False), m_Words(y))
             item = New ListViewItem
             item.Text = m_Words(y)
             item.SubItems.Add(TextOcc)

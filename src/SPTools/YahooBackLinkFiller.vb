@@ -12,6 +12,8 @@ Public Class YahooBackLinkFiller
     Private ObjFiller As New YahooBackLinkFinder
     Public Sub Fill(ByVal URL As String, ByRef TargetListview As ListView, _
     Optional ByVal Limit As Integer = 10, Optional ByVal DeepSearch As Boolean = False)
+        ' A finder serves one search, so each Fill gets a new one, before any status a Stop may follow.
+        ObjFiller = New YahooBackLinkFinder
         m_Target = TargetListview
         m_DeepSearch = DeepSearch
         m_Limit = Limit

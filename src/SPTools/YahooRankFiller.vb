@@ -14,8 +14,7 @@ Namespace SPTools
         Private m_URL As String
         Private m_Target As ListView
         ''' <summary>
-        ''' Initialised to -1 so the first FillRank call advances to keyword 0. Fill never resets
-        ''' it.
+        ''' Initialised to -1 so the first FillRank call advances to keyword 0. Fill resets it.
         ''' </summary>
         Private m_Current As Integer = -1
         Private m_Stop As Boolean = False
@@ -31,6 +30,8 @@ Namespace SPTools
             m_URL = URL
             m_Target = lstTarget
             lstTarget.Items.Clear()
+            m_Current = -1
+            m_Stop = False
             FillRank()
         End Sub
 
@@ -68,11 +69,11 @@ Namespace SPTools
         End Sub
         Private Sub GetProgress(ByVal Progress As Decimal)
             ' Each keyword owns an equal part of 0-100. With 2 keywords, the second (m_Current 1)
-            ' at 40 gives 50 + 20 = 70. An inner 100 gives 50.
+            ' at 40 gives 50 + 20 = 70. An inner 100 gives 100.
             If Progress <> 100 Then
                 RaiseEvent Progress(Math.Round(m_Current / m_Keywords.Length * 100 + Progress / m_Keywords.Length, 2))
             Else
-                RaiseEvent Progress(Math.Round(m_Current / m_Keywords.Length * 100, 2))
+                RaiseEvent Progress(Math.Round((m_Current + 1) / m_Keywords.Length * 100, 2))
             End If
         End Sub
         ''' <summary>

@@ -26,7 +26,7 @@ Public Class CompetitorsTests
                    Main.cmdCompareKeywordOccurrence.PerformClick()
                    Dim Rows As String() = Tree(Main.lstKeywordOccurrenceComparison)
                    Assert.Equal(4, Rows.Length)
-                   Assert.Matches("^tomato \| http://www.gardenseeds.example/tomato.htm \| 13 [0-9]+ [0-9]+ [0-9.]+ %$", Rows.Single(Function(r) r.StartsWith("tomato | http://www.gardenseeds")))
+                   Assert.Matches("^tomato \| http://www.gardenseeds.example/tomato.htm \| 6 [0-9]+ [0-9]+ [0-9.]+ %$", Rows.Single(Function(r) r.StartsWith("tomato | http://www.gardenseeds")))
                    Assert.Contains(Rows, Function(r) r.StartsWith("seeds | http://www.seedshop.example/ | "))
                    Assert.Contains(Rows, Function(r) r.StartsWith("tomato | http://www.tomatofarm.example | "))
                End Sub)
@@ -42,6 +42,32 @@ Public Class CompetitorsTests
                    Assert.Contains("seeds | http://www.gardenseeds.example | 1 1 1", Rows)
                    Assert.Contains("seeds | http://www.seedshop.example | 2 2 2", Rows)
                    Assert.Contains("tomato | http://www.tomatofarm.example | 2 2 2", Rows)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ComparisonsOfAProjectWithoutCompetitorsEndOnStop()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenMain()
+                   Dim Project As String = OpenExampleFile()
+                   Dim Saved As String = Path.Combine(ProjectsDir, "gardenseeds.example", "gardenseeds.example.xml")
+                   Dim Doc As New Xml.XmlDocument
+                   Doc.Load(Saved)
+                   For Each Competitor As Xml.XmlNode In Doc.SelectNodes("//Competitor")
+                       Competitor.ParentNode.RemoveChild(Competitor)
+                   Next
+                   Doc.Save(Saved)
+                   Main.LoadProject(Project)
+                   Main.cboOccurrenceCompareWith.SelectedIndex = 0
+                   Dim Stopped As Integer
+                   For Each Compare As Object() In {New Object() {Main.mnuToolsCompetitorsManagerKeywordOcc, Main.cmdCompareKeywordOccurrence}, New Object() {Main.mnuToolsCompetitorsManagerRank, Main.cmdCompareRank}}
+                       CType(Compare(0), MenuItem).PerformClick()
+                       ' Nothing to compare: the run ends before its status dialog opens, and Stop closes it.
+                       StopWhen(Function() True, Sub(Status) Stopped += 1)
+                       CType(Compare(1), Button).PerformClick()
+                   Next
+                   Assert.Equal(2, Stopped)
+                   Assert.True(Main.Enabled)
                End Sub)
     End Sub
 

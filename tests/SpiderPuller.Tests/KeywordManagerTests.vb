@@ -111,14 +111,40 @@ Public Class KeywordManagerTests
     End Sub
 
     <Fact>
-    Public Sub GoogleSuggestionsForAKeywordTheWebLacksEndWithAnEmptyList()
+    Public Sub GoogleAndCompetitorSuggestionsForAKeywordTheWebLacksEndWithEmptyLists()
         Ui.Run(Sub()
                    Dim Main As frmMain = OpenExample()
                    SetKeywords(Main, "zucchini")
                    Main.mnuToolsKMGoogle.PerformClick()
                    Main.cmdSuggestGoogle.PerformClick()
                    Assert.Equal(0, Main.lstGoogleKeywords.Items.Count)
+                   Main.mnuToolsKMCompetitors.PerformClick()
+                   Main.cmdSuggestCompetitorKeywords.PerformClick()
+                   Assert.Equal(0, Main.lstCompetitorKeywords.Items.Count)
                    Assert.True(Main.Enabled)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PopularityAndOvertureFillersFillAgainAfterAStopOrAFinishedRun()
+        Ui.Run(Sub()
+                   Dim List As New ListView
+                   Dim Done As Boolean
+                   Dim Popularity As New SPTools.PopCompFiller
+                   AddHandler Popularity.Status, Sub(s, d) Done = Done Or s = "Done"
+                   Popularity.Cancel()
+                   Popularity.Fill("herb", List)
+                   Ui.Await(Function() Done)
+                   Assert.Equal(New String() {"400", "3"}, Rows(List)("herb"))
+                   Dim Overture As New SPTools.OvertureFiller
+                   AddHandler Overture.Status, Sub(s, d) Done = Done Or s = "Done"
+                   Overture.Cancel()
+                   For Each Turn As Integer In {1, 2}
+                       Done = False
+                       Overture.Fill("herb", List, 1)
+                       Ui.Await(Function() Done)
+                       Assert.Equal(New String() {"400", "3"}, Rows(List)("herb"))
+                   Next
                End Sub)
     End Sub
 
@@ -145,15 +171,14 @@ Public Class KeywordManagerTests
                    Main.txtLimitCompetitors.Text = "2"
                    Main.cmdSuggestCompetitorKeywords.PerformClick()
                    Dim Found = Rows(Main.lstCompetitorKeywords)
-                   Assert.Equal(New String() {"tomato", "tomato seeds", "heirloom tomato"}, Found.Keys.ToArray())
-                   Assert.Equal(New String() {"100", "1"}, Found("heirloom tomato"))
+                   Assert.Equal(New String() {"tomato", "tomato seeds"}, Found.Keys.ToArray())
+                   Assert.Equal(New String() {"900", "6"}, Found("tomato seeds"))
 
                    Main.lstCompetitorKeywords.Items(1).Checked = True
-                   Main.lstCompetitorKeywords.Items(2).Checked = True
                    Ui.AnswerMessage(DialogResult.OK)
                    Main.cmdAddCompetitorKeywords.PerformClick()
                    Assert.Equal("Keywords Added to Keywords List", Ui.Messages.Last())
-                   Assert.Equal("tomato, tomato seeds, heirloom tomato", Main.txtKeywords.Text)
+                   Assert.Equal("tomato, tomato seeds", Main.txtKeywords.Text)
                    Main.mnuToolsKMCompetitors.PerformClick()
                    Main.lstCompetitorKeywords.Items(1).Checked = True
                    Ui.AnswerMessage(DialogResult.OK)

@@ -30,6 +30,26 @@ Public Class RankBacklinksTests
     End Sub
 
     <Fact>
+    Public Sub RankFillersRankAgainWhenFilledOnceMore()
+        Ui.Run(Sub()
+                   Dim List As New ListView
+                   Dim Done As Boolean
+                   Dim Google As New SPTools.GoogleRankFiller, Yahoo As New SPTools.YahooRankFiller, MSN As New SPTools.MSNRankFiller
+                   AddHandler Google.Status, Sub(s, d) Done = Done Or s = "Done"
+                   AddHandler Yahoo.Status, Sub(s, d) Done = Done Or s = "Done"
+                   AddHandler MSN.Status, Sub(s, d) Done = Done Or s = "Done"
+                   For Each Fill As Action In {Sub() Google.Fill("seeds", "www.gardenseeds.example", List, 1), Sub() Yahoo.Fill("seeds", "www.gardenseeds.example", List, 1), Sub() MSN.Fill("seeds", "www.gardenseeds.example", List, 1)}
+                       For Each Turn As Integer In {1, 2}
+                           Done = False
+                           Fill()
+                           Ui.Await(Function() Done)
+                           Assert.Equal(New String() {"9", "1", "1"}, Rows(List)("seeds"))
+                       Next
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub BacklinksOfTheSiteWithAnchorTextOrNotFoundOneRowPerSite()
         Ui.Run(Sub()
                    Dim Main As frmMain = OpenExample()

@@ -45,14 +45,32 @@ Public Class SiteManagerTests
                    Main.cmdFindOccurrence.PerformClick()
                    Ui.Await(Function() Main.lstMyKeywordOccurrence.Items.Count = 2)
                    Dim Mine = Main.lstMyKeywordOccurrence.Items.Cast(Of ListViewItem).ToDictionary(Function(i) i.Text)
-                   Assert.Equal("8", Mine("tomato").SubItems(1).Text)
+                   ' Only the body counts: the title and meta tags hold tomato four times more.
+                   Assert.Equal("4", Mine("tomato").SubItems(1).Text)
                    Dim Others = Main.lstOtherKeywordOccurrence.Items.Cast(Of ListViewItem).ToDictionary(Function(i) i.Text)
                    Assert.False(Others.ContainsKey("seeds"))
                    Assert.False(Others.ContainsKey("tomato"))
-                   Assert.Equal(New String() {"garden", "8", "0", "0", "0"}, Others("garden").SubItems.Cast(Of ListViewItem.ListViewSubItem).Take(5).Select(Function(c) c.Text).ToArray())
+                   Assert.Equal(New String() {"garden", "3", "0", "0", "0"}, Others("garden").SubItems.Cast(Of ListViewItem.ListViewSubItem).Take(5).Select(Function(c) c.Text).ToArray())
                    Assert.Equal("1", Others("herb").SubItems(2).Text)
                    Assert.EndsWith(" %", Others("garden").SubItems(5).Text)
                    Assert.Contains("garden seeds", Others.Keys)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OtherWordsReportListsAPageOfOneWordAndRunsAgainAfterAStop()
+        Ui.Run(Sub()
+                   Dim Report As New SPTools.OtherWordOccReport
+                   Dim List As New ListView
+                   Dim Done As Boolean
+                   AddHandler Report.Status, Sub(s, d) Done = Done Or s = "Done"
+                   For Each Turn As Integer In {1, 2}
+                       Done = False
+                       Report.FindOccurrence("http://www.comingsoon.example/", List, True)
+                       Ui.Await(Function() Done)
+                       Assert.Equal("welcome", List.Items.Cast(Of ListViewItem).Single().Text)
+                       Report.Cancel()
+                   Next
                End Sub)
     End Sub
 
