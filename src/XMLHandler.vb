@@ -277,15 +277,13 @@ Public Class XMLHandler
 
     Public Sub XMLtoTreeListView(ByVal XMLPath As String, ByRef lstTarget As TreeListView.TreeListView, Optional ByVal ClearCols As Boolean = True)
         LoadDoc(XMLPath)
-        Dim Count, i As Int32
+        Dim Count As Int32
         Dim Root As String = m_XMLDoc.DocumentElement.Name
         Dim Cols As Collections.ArrayList
         Dim Widths As Collections.ArrayList
         Dim Align As Collections.ArrayList
         Dim Headings As Collections.ArrayList
         Dim Items As Collections.ArrayList
-        Dim IDs As Collections.ArrayList
-        Dim Values As Collections.ArrayList
         Dim Node As TreeListView.Node
         Cols = GetValues("/" & Root & "/Structure/Column")
         Widths = GetAttributes("/" & Root & "/Structure/Column", "width", "", "")
@@ -304,24 +302,17 @@ Public Class XMLHandler
             Node.Expand()
         Next
         Items = GetAttributes("/" & Root & "/Data/Node/SubNode", "value", "", "")
-        IDs = GetAttributes("/" & Root & "/Data/Node/SubNode", "index", "", "")
-        Values = GetValues("/" & Root & "/Data/Node/SubNode/Item")
-        Dim PID As Int32 = -1, CID As Int32 = -1
+        Dim SubNodes As XmlNodeList = m_XMLDoc.SelectNodes("/" & Root & "/Data/Node/SubNode")
+        Dim PID As Int32
         For Count = 0 To Items.Count - 1
-            If PID >= Headings.Count Then Exit For
-            ' A saved index of 0 starts the next parent. For example, indexes 0,1,0 put two
-            ' subnodes under parent 0 and one under parent 1.
-            If IDs(Count) = 0 Then
-                PID += 1
-            End If
+            ' A subnode goes under the parent at its Node's position, so a parent saved without
+            ' subnodes keeps none.
+            PID = SubNodes(Count).SelectNodes("../preceding-sibling::Node").Count
             Dim p As TreeListView.Node = lstTarget.Nodes(PID).Nodes.Add(Items(Count))
-            ' The first column holds the subnode text. Each subnode takes the next Cols.Count - 1
-            ' values from the flat Item list, and the loop stops once that list runs out.
-            For i = 1 To Cols.Count - 1
-                If CID < Values.Count - 1 Then
-                    CID += 1
-                    p.Items.Add(Values(CID))
-                End If
+            ' The first column holds the subnode text. Each subnode takes the values of its own
+            ' Item elements, however many it was saved with.
+            For Each Value As XmlNode In SubNodes(Count).SelectNodes("Item")
+                p.Items.Add(Value.InnerText)
             Next
         Next
     End Sub

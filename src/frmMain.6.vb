@@ -124,8 +124,8 @@ Partial Public Class frmMain
 
     Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        'just create the mutex!
-        Dim mtx As New System.Threading.Mutex(False, "SpiderPuller 1.00")
+        'just create the mutex! Static keeps it, and so this copy's hold on it, for the window's life.
+        Static mtx As New System.Threading.Mutex(False, "SpiderPuller 1.00")
 
         ' If another running copy already holds the named mutex, the 100 ms wait fails and this
         ' copy quits.
@@ -137,6 +137,7 @@ Partial Public Class frmMain
             ' offering to save.
             m_Saved = True
             Application.Exit()
+            Exit Sub
         End If
         m_Saved = True
         ttCustom.CustomBalloon(ttInfo, 1)

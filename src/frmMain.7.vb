@@ -7,9 +7,9 @@ Partial Public Class frmMain
     Private Sub ValidateLimits(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles txtLimitOverture.Validating, txtLimitGoogle.Validating, txtLimitCompetitors.Validating, txtTyposLimit.Validating, txtLimitGoogleBacklinks.Validating, txtLimitMSNBacklinks.Validating, txtLimitYahooBacklinks.Validating, txtLimitBacklinksSuggestions.Validating, txtCompetitorsRankDepth.Validating, txtGooglePageDepth.Validating, txtYahooPageDepth.Validating, txtMSNPageDepth.Validating
         Dim objText As TextBox
         objText = sender
-        ' Limits are kept between 1 and 100. Empty text or 0 becomes 5 and anything above 100
-        ' becomes 100. The text is compared as a number.
-        If objText.Text = "" Then objText.Text = 5
+        ' Limits are kept between 1 and 100. Empty or non-numeric text (pasted) or 0 becomes 5
+        ' and anything above 100 becomes 100. The text is compared as a number.
+        If Not IsNumeric(objText.Text) Then objText.Text = 5
         If objText.Text = 0 Then objText.Text = 5
         If objText.Text > 100 Then objText.Text = 100
     End Sub
@@ -103,8 +103,8 @@ Partial Public Class frmMain
     Private Sub tbpMyStatus_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles tbpMyStatus.Enter
 
         lnkTotalPages.Text = cboOccurrenceCompareWith.Items.Count
-        ' Counts the comma-separated entries stored in m_Keywords.
-        lnkMyKeywords.Text = Split(m_Keywords, ",").Length
+        ' Counts the comma-separated entries stored in m_Keywords; an empty list has none.
+        lnkMyKeywords.Text = If(m_Keywords = "", 0, Split(m_Keywords, ",").Length)
 
         If lstCompetitorBacklinks.Items.Count > 0 Then
             ' Sub-items 1, 2 and 3 of the first backlink row hold the Google, Yahoo and MSN
@@ -316,7 +316,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub txtKeywords_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtKeywords.TextChanged
-        If m_Keywords <> txtKeywords.Text Then
+        If BeautifyKeywords(m_Keywords) <> txtKeywords.Text Then
             cmdSaveKeywords.Enabled = True
         Else
             cmdSaveKeywords.Enabled = False
@@ -343,9 +343,8 @@ Partial Public Class frmMain
     Private Sub cmdAddTypos_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdAddTypos.Click
         Dim i As Integer
         For i = 0 To lstTypos.SelectedItems.Count - 1
-            ' This is a substring test, so a typo found anywhere inside the stored list, even
-            ' inside a longer keyword, counts as already present and is skipped.
-            If Not m_Keywords.IndexOf(lstTypos.SelectedItems(i)) >= 0 Then
+            ' A typo already stored as a keyword of its own is skipped.
+            If Array.IndexOf(Split(m_Keywords, ","), lstTypos.SelectedItems(i)) < 0 Then
                 m_Keywords = m_Keywords & "," & lstTypos.SelectedItems(i)
             End If
         Next
@@ -458,9 +457,8 @@ Partial Public Class frmMain
                 ' Checked items are cleared after they are handled, so the same selection is not
                 ' added twice.
                 SelItem.Checked = False
-                ' As with typos, a substring match against the whole stored list counts as already
-                ' present.
-                If m_Keywords.IndexOf(SelItem.Text) < 0 Then
+                ' As with typos, a keyword already stored as one of its own is not added again.
+                If Array.IndexOf(Split(m_Keywords, ","), SelItem.Text) < 0 Then
                     m_Keywords = m_Keywords & "," & SelItem.Text
                     IsUpdated = True
                 End If

@@ -362,7 +362,7 @@ Partial Public Class frmMain
 
     Private Sub mnuContextCopy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuContextCopy.Click
         Dim lstControl As ListView
-        Dim Clip As String
+        Dim Clip As String = ""
 
         lstControl = DirectCast(mnuContext.SourceControl, ListView)
         For Each ListItem As ListViewItem In lstControl.SelectedItems
@@ -469,7 +469,7 @@ Partial Public Class frmMain
         output = output.Substring(0, output.Length - 1) & vbCrLf
         For Each lstitem As ListViewItem In lstControl.Items
             For Each subitem As ListViewItem.ListViewSubItem In lstitem.SubItems
-                output = output & """" & subitem.Text & """" & ","
+                output = output & """" & subitem.Text.Replace("""", """""") & """" & ","
             Next
             ' Every ListViewItem has at least one subitem (its own text), so there is always a
             ' trailing comma to drop.

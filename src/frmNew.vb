@@ -360,10 +360,12 @@ Public Class frmNew
         oFetcher.Fetch()
     End Sub
     ''' <summary>
-    ''' Typed keywords feed only the search step, so only that result is marked stale.
+    ''' Typed keywords feed the word analysis, which leaves them out, and the search step, so both
+    ''' results are marked stale.
     ''' </summary>
     Private Sub txtKeywords_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtKeywords.TextChanged
         m_GlobalComputed = False
+        m_Analysed = False
     End Sub
     Private Sub ErrorMessage(ByVal Message As String)
         MsgBox(Message, MsgBoxStyle.Critical)
@@ -430,6 +432,12 @@ Public Class frmNew
                 Link.LinkURL = Link.LinkURL.Substring(Pos).Trim
             End If
 
+            ' Remaining relative paths get a leading slash, while links to other hosts keep their
+            ' http prefix.
+            If (Link.LinkURL.StartsWith("/") = False And Link.LinkURL.StartsWith("http") = False) Then
+                Link.LinkURL = "/" + Link.LinkURL
+            End If
+
             ' Compares against URLs already normalised above, so an absolute link and its path
             ' form count as one row.
             For Loc As Integer = 0 To lstLinks.Items.Count - 1
@@ -442,12 +450,6 @@ Public Class frmNew
             ' An empty path or "/" is the home page itself, which is not listed.
             If Link.LinkURL = "" Or Link.LinkURL = "/" Then
                 Accept = False
-            End If
-
-            ' Remaining relative paths get a leading slash, while links to other hosts keep their
-            ' http prefix.
-            If (Link.LinkURL.StartsWith("/") = False And Link.LinkURL.StartsWith("http") = False) Then
-                Link.LinkURL = "/" + Link.LinkURL
             End If
 
             If Accept = True Then
@@ -634,7 +636,7 @@ Public Class frmNew
                     If lstGlobalCompetitors.Items(Loc).Text = oLink.LinkURL Then
                         ' A site found again for another keyword keeps one row and gathers its
                         ' keywords comma-separated.
-                        If (lstGlobalCompetitors.Items(Loc).SubItems(1).Text.IndexOf(Keyword) < 0) Then
+                        If Array.IndexOf(Split(lstGlobalCompetitors.Items(Loc).SubItems(1).Text, ","), Keyword) < 0 Then
                             lstGlobalCompetitors.Items(Loc).SubItems(1).Text += "," & Keyword
                         End If
                         Found = True

@@ -49,6 +49,8 @@ Public Class ListsTests
                    Assert.Equal(3, Main.lstGoogleRank.SelectedItems.Count)
                    Main.mnuContextDeSelect.PerformClick()
                    Assert.Equal(0, Main.lstGoogleRank.SelectedItems.Count)
+                   Main.mnuContextCopy.PerformClick()
+                   Assert.Equal("", Clipboard.GetText())
                    Main.lstGoogleRank.Items(1).Selected = True
                    Main.mnuContextCopy.PerformClick()
                    Assert.Equal("farm" & vbTab & "10" & vbTab & "2" & vbTab & "14" & vbTab & vbCrLf, Clipboard.GetText())
@@ -144,7 +146,7 @@ Public Class ListsTests
                        Raise(Box, "KeyPress", Press)
                        Assert.False(Press.Handled)
                    Next
-                   For Each Pair As String() In {New String() {"", "5"}, New String() {"0", "5"}, New String() {"150", "100"}, New String() {"42", "42"}}
+                   For Each Pair As String() In {New String() {"", "5"}, New String() {"0", "5"}, New String() {"150", "100"}, New String() {"42", "42"}, New String() {"4x", "5"}}
                        Box.Text = Pair(0)
                        Raise(Box, "Validating", New CancelEventArgs())
                        Assert.Equal(Pair(1), Box.Text)

@@ -118,9 +118,11 @@ Public Class ProjectTests
                                      Wizard.cmdBack.PerformClick()
                                  Next
                                  Wizard.txtKeywords.Text = "tomato"
-                                 For i As Integer = 1 To 3
-                                     NextStep(Wizard)
-                                 Next
+                                 NextStep(Wizard)
+                                 NextStep(Wizard)
+                                 ' The word analysis leaves out the keywords, so it runs again for the new ones.
+                                 Assert.DoesNotContain("tomato", Wizard.lstKeywords.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                                 NextStep(Wizard)
                                  Found = Wizard.lstGlobalCompetitors.Items.Cast(Of ListViewItem).ToDictionary(Function(c) c.Text, Function(c) c.SubItems(1).Text)
                                  Raise(Wizard.cmdCancelOpen, "Click")
                                  Return True
@@ -136,7 +138,10 @@ Public Class ProjectTests
         Ui.Run(Sub()
                    Dim Main As frmMain = OpenExample()
                    Main.lstGoogleRank.Items.Add("seeds").SubItems.AddRange(New String() {"7", "1", "2"})
+                   Main.lstRankComparison.Nodes.Add("herb")
                    Dim Node = Main.lstRankComparison.Nodes.Add("tomato")
+                   ' A row that a stopped comparison did not reach has no values yet.
+                   Node.Nodes.Add("http://www.tomatofarm.example")
                    Dim Child = Node.Nodes.Add("http://www.gardenseeds.example")
                    Child.Items.Add("3") : Child.Items.Add("1") : Child.Items.Add("0")
                    Ui.AnswerMessage(DialogResult.Cancel)
@@ -168,9 +173,11 @@ Public Class ProjectTests
                    Assert.Equal("Please Select a Project", Ui.Messages.Last())
                    Assert.Equal("seeds", Main.lstGoogleRank.Items.Cast(Of ListViewItem).Single().Text)
                    Assert.Equal("2", Main.lstGoogleRank.Items(0).SubItems(3).Text)
-                   Assert.Equal("tomato", Main.lstRankComparison.Nodes(0).Text)
-                   Assert.Equal("http://www.gardenseeds.example", Main.lstRankComparison.Nodes(0).Nodes(0).Text)
-                   Assert.Equal("1", Main.lstRankComparison.Nodes(0).Nodes(0).Items(1).Text)
+                   Assert.Equal(0, Main.lstRankComparison.Nodes(0).Nodes.Count)
+                   Dim Tomato = Main.lstRankComparison.Nodes(1)
+                   Assert.Equal(New String() {"http://www.tomatofarm.example", "http://www.gardenseeds.example"}, Tomato.Nodes.Cast(Of TreeListView.Node).Select(Function(n) n.Text).ToArray())
+                   Assert.Equal(0, Tomato.Nodes(0).Items.Count)
+                   Assert.Equal(New String() {"3", "1", "0"}, Tomato.Nodes(1).Items.Cast(Of TreeListView.Item).Select(Function(i) i.Text).ToArray())
                End Sub)
     End Sub
 
