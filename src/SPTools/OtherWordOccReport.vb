@@ -42,7 +42,8 @@ Namespace SPTools
             Dim objExtractor As New SEOBase.Extractor
             Dim objCounter As New SEOBase.WordCounter
             ' Counts words in the body only. This is the denominator of the density column.
-            Dim nWordCount As Double = objCounter.GetWordCount(objExtractor.GetBody(data))
+            Dim sBody As String = objExtractor.GetBody(data)
+            Dim nWordCount As Double = objCounter.GetWordCount(sBody)
 
             Dim strWords As String
 
@@ -94,7 +95,7 @@ Namespace SPTools
                 End If
                 RaiseEvent Status("Analyzing Data", "Getting Occurrence of " & m_Words(cnt) & " in Body")
                 ' Occurrences are counted in the body, the text that nWordCount covers.
-                nOccurrence = objCounter.GetOccurance(objExtractor.GetBody(data), m_Words(cnt))
+                nOccurrence = objCounter.GetOccurance(sBody, m_Words(cnt))
                 objItem = New ListViewItem
                 bFilterFound = False
                 For Cnt2 As Integer = 0 To m_FilterWords.Length - 1

@@ -44,8 +44,9 @@ Public Class WordOccReport
         Dim TotalWC As Double
         Dim item As ListViewItem
 
-        ' TotalWC is the denominator for the share column in the last step.
-        TotalWC = Counter.GetWordCount(Extractor.GetBody(data, True, True, 0, False))
+        ' The body's words are the denominator for the share column in the last step.
+        Dim Body As String = Extractor.GetBody(data, True, True, 0, False)
+        TotalWC = Counter.GetWordCount(Body)
 
         RaiseEvent Status("Extracting Data", "Extracting Links")
         Links = Extractor.GetLinks(data)
@@ -64,7 +65,7 @@ Public Class WordOccReport
                 Exit Sub
             End If
             RaiseEvent Status("Analyzing Data", "Getting Occurrence of " & m_Words(y) & " in Body")
-            TextOcc = Counter.GetOccurance(Extractor.GetBody(data, True, True, 0, False), m_Words(y))
+            TextOcc = Counter.GetOccurance(Body, m_Words(y))
             item = New ListViewItem
             item.Text = m_Words(y)
             item.SubItems.Add(TextOcc)
