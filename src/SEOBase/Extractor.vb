@@ -84,52 +84,52 @@ Namespace SEOBase
             Return matches.Count
 
         End Function
-        Public Function GetDomain(ByVal CompStr As String, Optional ByVal RemoveWWW As Boolean = True, Optional ByVal RemoveHTTP As Boolean = True) As String
-            Dim variable() As String
+        Public Function GetDomain(ByVal URL As String, Optional ByVal RemoveWWW As Boolean = True, Optional ByVal RemoveHTTP As Boolean = True) As String
+            Dim Parts() As String
             ' The trailing slash gives a bare host a terminator for the cut below.
-            CompStr = CompStr.Trim & "/"
+            URL = URL.Trim & "/"
             Dim http As String
             Dim x As Integer
 
-            variable = Split(CompStr, "/")
+            Parts = Split(URL, "/")
             If RemoveHTTP = True Then
-                If variable(0) = "http:" Or variable(0) = "https:" Then
-                    variable(0) = ""
+                If Parts(0) = "http:" Or Parts(0) = "https:" Then
+                    Parts(0) = ""
                     http = ""
                 End If
             Else
-                http = variable(0) & "//"
-                variable(0) = ""
+                http = Parts(0) & "//"
+                Parts(0) = ""
             End If
 
-            CompStr = Join(variable, "/")
-            CompStr = Replace(CompStr, "//", "")
-            x = CompStr.IndexOf("/")
-            If x > 0 Then CompStr = CompStr.Substring(0, x)
-            If RemoveWWW = True Then CompStr = Replace(CompStr, "www.", "")
+            URL = Join(Parts, "/")
+            URL = Replace(URL, "//", "")
+            x = URL.IndexOf("/")
+            If x > 0 Then URL = URL.Substring(0, x)
+            If RemoveWWW = True Then URL = Replace(URL, "www.", "")
             ' If http was never set, it is Nothing, and & treats that as empty.
-            CompStr = http & CompStr
-            Return CompStr
+            URL = http & URL
+            Return URL
 
         End Function
 
         Public Function GetImages(ByVal Data As String) As ArrayList
             Dim list As New ArrayList()
-            Dim m As Match, AMatch As Match
+            Dim m As Match, AltMatch As Match
             Dim matches As MatchCollection
             ' Tags may span lines. A missing src or alt attribute yields an empty string.
             matches = Regex.Matches(Data, "<img((.|\s)*?)>", RegexOptions.IgnoreCase)
 
             For Each m In matches
                 Dim img As Image
-                Dim tmatch As Match
+                Dim SrcMatch As Match
                 img = Nothing
 
-                tmatch = Regex.Match(m.Value, "src\s*=\s*(?:(?:\""(?<val>[^\""]*)\"")|(?<val>[^>\s]*))", RegexOptions.IgnoreCase)
-                AMatch = Regex.Match(m.Value, "alt\s*=\s*(?:(?:\""(?<val>[^\""]*)\"")|(?<val>[^>\s]*))", RegexOptions.IgnoreCase)
+                SrcMatch = Regex.Match(m.Value, "src\s*=\s*(?:(?:\""(?<val>[^\""]*)\"")|(?<val>[^>\s]*))", RegexOptions.IgnoreCase)
+                AltMatch = Regex.Match(m.Value, "alt\s*=\s*(?:(?:\""(?<val>[^\""]*)\"")|(?<val>[^>\s]*))", RegexOptions.IgnoreCase)
 
-                img.ALTText = AMatch.Groups("val").Value
-                img.ImageSrc = tmatch.Groups("val").Value
+                img.ALTText = AltMatch.Groups("val").Value
+                img.ImageSrc = SrcMatch.Groups("val").Value
 
                 list.Add(img)
             Next
@@ -137,7 +137,6 @@ Namespace SEOBase
         End Function
 
         Public Function GetTitle(ByVal Data As String) As String
-            Dim list As New ArrayList()
             Dim m As Match
             ' Returns "" when there is no title or it spans lines.
             m = Regex.Match(Data, "<title>(?:(?<title>(.*?)))</title>", RegexOptions.IgnoreCase)
@@ -146,7 +145,6 @@ Namespace SEOBase
         End Function
 
         Public Function GetKeywords(ByVal Data As String) As String
-            Dim list As New ArrayList()
             Dim m As Match
             ' Only matches when name comes before content in the tag. The first match wins and ""
             ' means none.
@@ -156,7 +154,6 @@ Namespace SEOBase
         End Function
 
         Public Function GetDescription(ByVal Data As String) As String
-            Dim list As New ArrayList()
             Dim m As Match
             m = Regex.Match(Data, "<meta\s*[^>]* name=[\""]*description[\""]*\s*content\s*=\s*(?:(?:\""(?<text>[^\""]*)\"")|(?<text>[^>\s]*))(.*?)>", RegexOptions.IgnoreCase)
             Return m.Groups("text").Value
@@ -174,7 +171,7 @@ Namespace SEOBase
                                    Optional ByVal FromEnd As Boolean = False) As String
             Dim x As Integer
             Dim m As Match
-            Dim muster As String
+            Dim Pattern As String
             Dim amatch As Match
             Dim AMatches As MatchCollection
 
@@ -195,8 +192,8 @@ Namespace SEOBase
                     amatch = Regex.Match(m.Value, "alt\s*=\s*(?:(?:\""(?<val>[^\""]*)\"")|(?<val>[^>\s]*))", RegexOptions.IgnoreCase)
                     ' Escaped so the tag is matched literally. Every identical copy of the tag is
                     ' replaced by the alt text, taken literally too ($ included).
-                    muster = Regex.Escape(m.Value)
-                    Data = Regex.Replace(Data, muster, amatch.Groups("val").ToString.Replace("$", "$$"))
+                    Pattern = Regex.Escape(m.Value)
+                    Data = Regex.Replace(Data, Pattern, amatch.Groups("val").ToString.Replace("$", "$$"))
                 Next
             End If
             ' Scripts go before the general tag strip, which would otherwise leave their code

@@ -36,7 +36,7 @@ Public Class GoogleFetch
         e = New Extractor
         Data = e.GetBody(Data, False, False, 0, False)
 
-        Dim list As ArrayList = New ArrayList
+        Dim list As ArrayList
         Dim m As Match
         Dim count As String
         ' Matches lowercase text such as "about <b>1,230</b> for" in the lowercased body. A
@@ -50,9 +50,7 @@ Public Class GoogleFetch
         ' Links come only from the first line that starts a div and runs at least 100 characters.
         m = Regex.Match(Data, "<div(.*?)(clear=all)?.{100,}")
 
-        Dim y As New Extractor()
-
-        list = y.GetLinks(m.Value)
+        list = e.GetLinks(m.Value)
 
         t = New ArrayList
 
@@ -65,7 +63,6 @@ Public Class GoogleFetch
             If l.LinkURL.IndexOf("q=cache") > 0 Then hit = False
             If l.LinkURL.IndexOf("q=related") > 0 Then hit = False
             If l.LinkURL.IndexOf("q=+site") > 0 Then hit = False
-            If l.LinkURL.IndexOf("filter=0") > 0 Then hit = False
             If l.LinkURL.IndexOf("filter=0") > 0 Then hit = False
             If l.LinkURL.IndexOf("print?q") > 0 Then hit = False
             If l.LinkURL.IndexOf("print?id") > 0 Then hit = False

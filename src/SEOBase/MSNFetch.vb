@@ -28,7 +28,7 @@ Public Class MSNFetch
         Dim m As Match
         Dim count As String
         Dim l As Link
-        Dim list1 As ArrayList
+        Dim links As ArrayList
         Dim e As Extractor
 
         e = New Extractor()
@@ -43,10 +43,10 @@ Public Class MSNFetch
         ' Stops at the first </div> on the same line, so nested divs cut the result block short.
         m = Regex.Match(Data, "(<div id=)[\""](results)[\""](.*?)>(.*?)(</div>)")
 
-        list1 = e.GetLinks(m.Value)
+        links = e.GetLinks(m.Value)
         Dim hit As Boolean
         ' Cached copies and site: searches are not results, so they are dropped.
-        For Each l In list1
+        For Each l In links
             hit = True
             If l.LinkURL.IndexOf("msnscache.com/cache.aspx") > 0 Then hit = False
             If l.LinkURL.IndexOf("q=site:") > 0 Then hit = False

@@ -74,7 +74,6 @@ Namespace SEOBase
                     toverture.Count = tcount
                     toverture.Keyword = tkeyword.Trim()
                     SuggestionList.Add(toverture)
-                    toverture = New OvertureKeyword
                 End If
 
             Next

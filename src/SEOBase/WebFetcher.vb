@@ -1,7 +1,5 @@
 Option Explicit On
 
-Imports System.Management
-Imports Microsoft.Win32
 Imports System.Threading
 Namespace SEOBase
 ''' <summary>
@@ -70,12 +68,8 @@ Public Class WebFetcher
 
                 Dim proxy As New Net.WebProxy(m_ProxyServer, m_ProxyPort)
 
-                proxy.BypassProxyOnLocal() = True
+                proxy.BypassProxyOnLocal = True
                 ObjHTTPReq.Proxy = proxy
-
-            Else
-
-                Dim DefaultProxy As Net.WebProxy = Net.WebProxy.GetDefaultProxy()
 
             End If
 
@@ -93,8 +87,6 @@ Public Class WebFetcher
             ResStream.Close()
             ObjHTTPReq.Abort()
             ObjHTTPRes.Close()
-            ObjHTTPReq = Nothing
-            ObjHTTPRes = Nothing
             RaiseEvent Status("Download Complete")
             RaiseEvent DataArrival(Response)
 

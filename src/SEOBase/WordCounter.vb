@@ -9,17 +9,14 @@ Public Class WordCounter
     ''' Counts case-insensitive matches of Key taken literally. Both punctuation groups may match
     ''' nothing, so Key is also counted inside longer words: "seo" in "seoul" is one match.
     ''' </summary>
-    Function GetOccurance(ByVal Source As String, ByVal Key As String) As Integer
+    Function GetOccurrence(ByVal Source As String, ByVal Key As String) As Integer
         Source = " " & Source & " "
 
         Key = "(\s|[\.,;:()])*" & Regex.Escape(Key) & "(\s|[\.,;:()])*"
 
 
         Dim MCount As MatchCollection
-        Dim Expre As Regex
         MCount = Regex.Matches(Source, Key, RegexOptions.IgnoreCase)
-
-        Expre = Nothing
 
         Return MCount.Count
     End Function
@@ -50,7 +47,7 @@ Public Class WordCounter
 
             For Index = 0 To Words.Length - 1
                 ' The comparison is case-sensitive, so "The" is kept while "the" is dropped.
-                If "" & Temp & "" = Words(Index) Then HaveWord = True
+                If Temp = Words(Index) Then HaveWord = True
             Next
 
             If Not HaveWord And Temp.Length > 2 Then Filter.Add(Temp)
@@ -62,27 +59,27 @@ Public Class WordCounter
     End Function
 
     Function GetWords(ByVal Data As String) As ArrayList
-        Dim Expre As String
+        Dim Pattern As String
         Dim Matched As Match
         Dim MatchedCollection As MatchCollection
-        Dim WordList As String
+        Dim Word As String
 
         GetWords = New ArrayList
 
         ' ":-?" is a range from ':' to '?', so '-' is not excluded and hyphenated words stay
         ' whole. Runs shorter than 4 characters are skipped.
-        Expre = "\s*(?:(?<Word>[^ ,;.:-?'&#@()]{4,}))"
+        Pattern = "\s*(?:(?<Word>[^ ,;.:-?'&#@()]{4,}))"
 
         Data = " " & Data & " "
-        MatchedCollection = Regex.Matches(Data, Expre, RegexOptions.IgnoreCase)
+        MatchedCollection = Regex.Matches(Data, Pattern, RegexOptions.IgnoreCase)
 
         For Each Matched In MatchedCollection
-            WordList = Matched.Value.Trim
+            Word = Matched.Value.Trim
 
-            If WordList.Length <> 0 Then
+            If Word.Length <> 0 Then
                 ' Duplicates are dropped ignoring case and the first spelling is kept: "Search
                 ' tools search TOOLS" gives "Search" and "tools".
-                If Not checkRedundancy(GetWords, WordList) Then GetWords.Add(WordList)
+                If Not checkRedundancy(GetWords, Word) Then GetWords.Add(Word)
             End If
         Next
     End Function
@@ -100,42 +97,42 @@ Public Class WordCounter
         'And Mighty
         'Great to use after word filtering to find out more useful keyword densities
 
-        Dim Expre As String
+        Dim Pattern As String
         Dim Matched As Match
         Dim MatchedCollection As MatchCollection
-        Dim WordList As String
+        Dim Phrase As String
 
         GetPhrases = New ArrayList
 
         ' Each word needs 4 or more characters and a whitespace after it. Matches do not overlap,
         ' so "search engine ranking tools" gives "search engine" and "ranking tools" but not
         ' "engine ranking".
-        Expre = "\s*(?:(?<Word>([^ ,;:-?'&#@().]{4,}\s){2}))"
+        Pattern = "\s*(?:(?<Word>([^ ,;:-?'&#@().]{4,}\s){2}))"
 
 
         ' The trailing space supplies the whitespace the last word needs to match.
         Data = " " & Data & " "
-        MatchedCollection = Regex.Matches(Data, Expre, RegexOptions.IgnoreCase)
+        MatchedCollection = Regex.Matches(Data, Pattern, RegexOptions.IgnoreCase)
 
         For Each Matched In MatchedCollection
-            WordList = Matched.Value.Trim
+            Phrase = Matched.Value.Trim
 
-            If WordList.Length <> 0 Then
-                If Not checkRedundancy(GetPhrases, WordList) Then GetPhrases.Add(WordList)
+            If Phrase.Length <> 0 Then
+                If Not checkRedundancy(GetPhrases, Phrase) Then GetPhrases.Add(Phrase)
             End If
         Next
     End Function
 
     Function GetWordCount(ByVal Data As String) As Long
-        Dim Expre As String
+        Dim Pattern As String
         Dim MatchedCollection As MatchCollection
 
 
         ' Each run of \w counts as one word, so "it's a test" counts 4.
-        Expre = "\s*(?:(?<Word>[\w]+))(\s|[,;:]*\s*)"
+        Pattern = "\s*(?:(?<Word>[\w]+))(\s|[,;:]*\s*)"
 
         Data = " " & Data & " "
-        MatchedCollection = Regex.Matches(Data, Expre, RegexOptions.IgnoreCase)
+        MatchedCollection = Regex.Matches(Data, Pattern, RegexOptions.IgnoreCase)
 
         GetWordCount = MatchedCollection.Count
 

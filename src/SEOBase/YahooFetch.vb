@@ -29,39 +29,38 @@ Public Class YahooFetch
         e = New Extractor
         Data = e.GetBody(Data, False, False, 0, False)
 
-        Dim mylist As ArrayList = New ArrayList
-        Dim mycount As String
-        Dim mymatch As Match
-        Dim myllist As New Link, [mybase] As New ArrayList
-        Dim links, descess As MatchCollection
-        Dim linktext, descstr As String
+        Dim count As String
+        Dim m As Match
+        Dim l As New Link, list As New ArrayList
+        Dim urls, abstracts As MatchCollection
+        Dim urltext, abstracttext As String
 
         ' A non-numeric count becomes 0. Tags are matched in lowercase, as GetBody returns.
-        mymatch = Regex.Match(Data, "(about|of)\s*<strong>(?:(?<result>(.*?)))</strong>\s*(for|linking)")
-        mycount = mymatch.Groups("result").Value
-        If Not IsNumeric(mycount) Then mycount = 0
+        m = Regex.Match(Data, "(about|of)\s*<strong>(?:(?<result>(.*?)))</strong>\s*(for|linking)")
+        count = m.Groups("result").Value
+        If Not IsNumeric(count) Then count = 0
 
 
-        links = Regex.Matches(Data, "<em class=yschurl>(?:(?<result>(.*?)))</em>")
-        descess = Regex.Matches(Data, "<div class=yschabstr>(?:(?<result>(.*?)))</div>")
+        urls = Regex.Matches(Data, "<em class=yschurl>(?:(?<result>(.*?)))</em>")
+        abstracts = Regex.Matches(Data, "<div class=yschabstr>(?:(?<result>(.*?)))</div>")
 
-        For i As Integer = 0 To links.Count - 1
-            linktext = Regex.Replace(links(i).Value, "<((.|[\s\n])*?)>", "")
+        For i As Integer = 0 To urls.Count - 1
+            urltext = Regex.Replace(urls(i).Value, "<((.|[\s\n])*?)>", "")
             ' URLs and abstracts pair by position. Without a matching abstract, a link keeps the
             ' previous text, or Nothing for the first.
-            If i <= descess.Count - 1 Then
-                descstr = Regex.Replace(descess(i).Value, "<(.*?)>", "")
+            If i <= abstracts.Count - 1 Then
+                abstracttext = Regex.Replace(abstracts(i).Value, "<(.*?)>", "")
             End If
-            myllist.LinkText = descstr
+            l.LinkText = abstracttext
             ' The displayed URL has no scheme, so one is added.
-            myllist.LinkURL = "http://" & linktext
-            [mybase].Add(myllist)
+            l.LinkURL = "http://" & urltext
+            list.Add(l)
         Next
 
-        If [mybase].Count <> 0 Then
-            RaiseEvent Results(m_Keyword, mycount, [mybase])
+        If list.Count <> 0 Then
+            RaiseEvent Results(m_Keyword, count, list)
         Else
-            RaiseEvent Results(m_Keyword, 0, [mybase])
+            RaiseEvent Results(m_Keyword, 0, list)
         End If
 
     End Sub

@@ -67,7 +67,7 @@ Namespace SPTools
 
                 RaiseEvent Status("Analyzing Data", "Getting Occurrence of " & m_Keyword & " in Body")
 
-                i = Count.GetOccurance(BodyStr, m_Keyword)
+                i = Count.GetOccurrence(BodyStr, m_Keyword)
                 m_Target.Items.Add(CStr(i))
 
                 j = 0

@@ -95,7 +95,7 @@ Namespace SPTools
                 End If
                 RaiseEvent Status("Analyzing Data", "Getting Occurrence of " & m_Words(cnt) & " in Body")
                 ' Occurrences are counted in the body, the text that nWordCount covers.
-                nOccurrence = objCounter.GetOccurance(sBody, m_Words(cnt))
+                nOccurrence = objCounter.GetOccurrence(sBody, m_Words(cnt))
                 objItem = New ListViewItem
                 bFilterFound = False
                 For Cnt2 As Integer = 0 To m_FilterWords.Length - 1

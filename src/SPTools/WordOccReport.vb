@@ -65,7 +65,7 @@ Public Class WordOccReport
                 Exit Sub
             End If
             RaiseEvent Status("Analyzing Data", "Getting Occurrence of " & m_Words(y) & " in Body")
-            TextOcc = Counter.GetOccurance(Body, m_Words(y))
+            TextOcc = Counter.GetOccurrence(Body, m_Words(y))
             item = New ListViewItem
             item.Text = m_Words(y)
             item.SubItems.Add(TextOcc)
