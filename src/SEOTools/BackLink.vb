@@ -1,9 +1,3 @@
-#Region "Namespaces"
-Imports System.Security.Cryptography
-Imports System.Windows.Forms
-Imports System.Drawing
-#End Region
-
 Namespace SEOTools
 
     Public Structure BackLink

@@ -183,7 +183,7 @@ Public Class GoogleBackLinkFinder
         Public Event BackLinks(ByVal URL As String, ByVal BackLinkList As ArrayList, ByVal TotalBacklinks As Long)
 
         Private m_BackLinks As New ArrayList
-        Private m_URL As String = 0
+        Private m_URL As String
         Private m_Start As Int32 = 0
         Private m_LinkCount As Integer
         Private m_Stop As Boolean = False
@@ -200,7 +200,6 @@ Public Class GoogleBackLinkFinder
 
             AddHandler Fetcher.Results, AddressOf Results
             Fetcher.GetResults(URL, m_Start)
-            Fetcher = Nothing
         End Sub
 
         Private Sub Results(ByVal Keyword As String, ByVal Count As Long, ByVal LinkList As ArrayList)
@@ -426,7 +425,7 @@ Public Class YahooBackLinkFinder
         Public Event BackLinks(ByVal URL As String, ByVal BackLinkList As ArrayList, ByVal TotalBacklinks As Long)
 
         Private m_BackLinks As New ArrayList
-        Private m_URL As String = 0
+        Private m_URL As String
         Private m_Start As Int32 = 0
         Private m_LinkCount As Integer
         Private m_Stop As Boolean = False
@@ -443,7 +442,6 @@ Public Class YahooBackLinkFinder
 
             AddHandler Fetcher.Results, AddressOf Results
             Fetcher.GetResults(URL, m_Start)
-            Fetcher = Nothing
 
         End Sub
 

@@ -138,7 +138,7 @@ Namespace SEOTools
             Public Event Progress(ByVal Progress As Decimal)
             Public Event BackLinks(ByVal URL As String, ByVal BackLinkList As ArrayList, ByVal TotalBacklinks As Long)
             Private m_BackLinks As New ArrayList
-            Private m_URL As String = 0
+            Private m_URL As String
             Private m_Start As Integer = 0
             Private m_LinkCount As Integer
             Private m_Stop As Boolean = False
@@ -151,7 +151,6 @@ Namespace SEOTools
 
                 AddHandler F.Results, AddressOf Results
                 F.GetResults(URL, m_Start)
-                F = Nothing
             End Sub
             Private Sub Results(ByVal Keyword As String, ByVal Count As Long, ByVal LinkList As ArrayList)
                 If m_Stop = True Then
@@ -196,9 +195,9 @@ Namespace SEOTools
     ''' Collects up to 100 pages that Google returns for a "site:" search, 10 per results page.
     ''' </summary>
     Public Class GoogleDepthFinder
-        Public Event IndexedPages(ByVal URL As String, ByVal Count As Long, ByVal BackLinkList As ArrayList)
-        Private m_RankDepthList As New ArrayList
-        Private m_URL As String = 0
+        Public Event IndexedPages(ByVal URL As String, ByVal Count As Long, ByVal PageList As ArrayList)
+        Private m_PageList As New ArrayList
+        Private m_URL As String
         Private m_Start As Integer = 0
         Private ObjExtractor As New SEOBase.Extractor
         Public Sub GetLinks(ByVal URL As String)
@@ -214,10 +213,10 @@ Namespace SEOTools
             ' more pages, so the list collected so far is reported.
             If Count > m_Start Then
                 For i As Integer = 0 To LinkList.Count - 1
-                    m_RankDepthList.Add(LinkList(i))
+                    m_PageList.Add(LinkList(i))
                     ' Items are added one at a time, so the list stops at exactly 100.
-                    If m_RankDepthList.Count > 99 Then
-                        RaiseEvent IndexedPages(m_URL, Count, m_RankDepthList)
+                    If m_PageList.Count > 99 Then
+                        RaiseEvent IndexedPages(m_URL, Count, m_PageList)
                         Exit Sub
                     End If
                 Next
@@ -225,7 +224,7 @@ Namespace SEOTools
                 ' Fetches the next results page at the new offset.
                 GetLinks(m_URL)
             Else
-                RaiseEvent IndexedPages(m_URL, Count, m_RankDepthList)
+                RaiseEvent IndexedPages(m_URL, Count, m_PageList)
             End If
         End Sub
     End Class
@@ -233,9 +232,9 @@ Namespace SEOTools
     ''' Same paging and 100-page limit as GoogleDepthFinder, using Yahoo.
     ''' </summary>
     Public Class YahooDepthFinder
-        Public Event IndexedPages(ByVal URL As String, ByVal Count As Long, ByVal BackLinkList As ArrayList)
-        Private m_RankDepthList As New ArrayList
-        Private m_URL As String = 0
+        Public Event IndexedPages(ByVal URL As String, ByVal Count As Long, ByVal PageList As ArrayList)
+        Private m_PageList As New ArrayList
+        Private m_URL As String
         Private m_Start As Integer = 0
         Public Sub GetLinks(ByVal URL As String)
             Dim F As New SEOBase.YahooFetch
@@ -249,16 +248,16 @@ Namespace SEOTools
         Private Sub Results(ByVal Keyword As String, ByVal Count As Long, ByVal LinkList As ArrayList)
             If Count > m_Start Then
                 For i As Integer = 0 To LinkList.Count - 1
-                    m_RankDepthList.Add(LinkList(i))
-                    If m_RankDepthList.Count > 99 Then
-                        RaiseEvent IndexedPages(m_URL, Count, m_RankDepthList)
+                    m_PageList.Add(LinkList(i))
+                    If m_PageList.Count > 99 Then
+                        RaiseEvent IndexedPages(m_URL, Count, m_PageList)
                         Exit Sub
                     End If
                 Next
                 m_Start += 10
                 GetLinks(m_URL)
             Else
-                RaiseEvent IndexedPages(m_URL, Count, m_RankDepthList)
+                RaiseEvent IndexedPages(m_URL, Count, m_PageList)
             End If
         End Sub
     End Class
@@ -267,9 +266,9 @@ Namespace SEOTools
     ''' Same paging and 100-page limit as GoogleDepthFinder, using MSN.
     ''' </summary>
     Public Class MSNDepthFinder
-        Public Event IndexedPages(ByVal URL As String, ByVal Count As Long, ByVal BackLinkList As ArrayList)
-        Private m_RankDepthList As New ArrayList
-        Private m_URL As String = 0
+        Public Event IndexedPages(ByVal URL As String, ByVal Count As Long, ByVal PageList As ArrayList)
+        Private m_PageList As New ArrayList
+        Private m_URL As String
         Private m_Start As Integer = 0
         Private ObjExtractor As New SEOBase.Extractor
         Public Sub GetLinks(ByVal URL As String)
@@ -283,16 +282,16 @@ Namespace SEOTools
         Private Sub Results(ByVal Keyword As String, ByVal Count As Long, ByVal LinkList As ArrayList)
             If Count > m_Start Then
                 For i As Integer = 0 To LinkList.Count - 1
-                    m_RankDepthList.Add(LinkList(i))
-                    If m_RankDepthList.Count > 99 Then
-                        RaiseEvent IndexedPages(m_URL, Count, m_RankDepthList)
+                    m_PageList.Add(LinkList(i))
+                    If m_PageList.Count > 99 Then
+                        RaiseEvent IndexedPages(m_URL, Count, m_PageList)
                         Exit Sub
                     End If
                 Next
                 m_Start += 10
                 GetLinks(m_URL)
             Else
-                RaiseEvent IndexedPages(m_URL, Count, m_RankDepthList)
+                RaiseEvent IndexedPages(m_URL, Count, m_PageList)
             End If
         End Sub
     End Class
