@@ -16,7 +16,6 @@ Public Class BacklinksSuggestionsFiller
     Private m_Stop As Boolean = False
     Private m_FinalList As New ArrayList
     Private m_Limit As Integer
-    Private m_GoogleDone, m_YahooDone, m_MSNDone As Boolean
     ''' <summary>The filler of the competitor whose backlinks are being fetched, so Cancel can stop it.</summary>
     Private m_GoogleFiller As GoogleBackLinkFiller
     Public Sub Fill(ByVal Keywords As String, ByRef TargetList As ListView, Optional ByVal Limit As Integer = 10)

@@ -17,10 +17,10 @@ Public Class CompetitorsBacklinksFiller
     Private m_NodesList As New ArrayList
     Public Sub Fill(ByVal URL As String, ByRef lstTarget As ListView, ByRef ObjXML As XMLHandler)
         lstTarget.Items.Clear()
-        Dim Nodes As ArrayList = ObjXML.GetAttributes("/Project/GlobalCompetitors/Competitor", "url", "", "")
+        Dim GlobalURLs As ArrayList = ObjXML.GetAttributes("/Project/GlobalCompetitors/Competitor", "url", "", "")
         Dim NodeExists As Boolean
 
-        Dim Nodes2 As ArrayList = ObjXML.GetAttributes("/Project/LocalCompetitors/Competitor", "url", "", "")
+        Dim LocalURLs As ArrayList = ObjXML.GetAttributes("/Project/LocalCompetitors/Competitor", "url", "", "")
         Dim Ex As New Extractor
 
         Dim Item As String
@@ -28,7 +28,7 @@ Public Class CompetitorsBacklinksFiller
         ' The own URL is row 0 and is queued first. Duplicates are checked against it too, so a
         ' competitor with the same URL gets no second row.
         m_NodesList.Add(lstTarget.Items.Add(URL))
-        For Each Item In Nodes
+        For Each Item In GlobalURLs
 
             If m_Stop Then
                 RaiseEvent Status("Done", "")
@@ -45,14 +45,13 @@ Public Class CompetitorsBacklinksFiller
             Next
 StopLoop:
             If Not NodeExists Then
-                Dim LV As New ListViewItem
-                LV = lstTarget.Items.Add(Item)
+                Dim LV As ListViewItem = lstTarget.Items.Add(Item)
                 m_NodesList.Add(LV)
 
             End If
 
         Next
-        For Each Item In Nodes2
+        For Each Item In LocalURLs
 
             If m_Stop Then
                 RaiseEvent Status("Done", "")
@@ -68,8 +67,7 @@ StopLoop:
 StopLoop2:
 
             If Not NodeExists Then
-                Dim LV As New ListViewItem
-                LV = lstTarget.Items.Add(Item)
+                Dim LV As ListViewItem = lstTarget.Items.Add(Item)
                 m_NodesList.Add(LV)
 
             End If

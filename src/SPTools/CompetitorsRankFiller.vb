@@ -25,13 +25,13 @@ Public Class CompetitorsRankFiller
     ''' </summary>
     Public Sub Fill(ByVal URL As String, ByRef lstTarget As TreeListView.TreeListView, ByRef ObjXML As XMLHandler, ByVal Depth As Integer)
         lstTarget.Nodes.Clear()
-        Dim Nodes As ArrayList = ObjXML.GetAttributes("/Project/GlobalCompetitors/Competitor", "url", "", "")
+        Dim GlobalURLs As ArrayList = ObjXML.GetAttributes("/Project/GlobalCompetitors/Competitor", "url", "", "")
         Dim ObjNode As TreeListView.Node
         Dim KeywordsString As String
         Dim NodeExists As Boolean
         Dim Keywords() As String
         Dim Keys As ArrayList
-        Dim Nodes2 As ArrayList = ObjXML.GetAttributes("/Project/LocalCompetitors/Competitor", "url", "", "")
+        Dim LocalURLs As ArrayList = ObjXML.GetAttributes("/Project/LocalCompetitors/Competitor", "url", "", "")
         Dim Ex As New Extractor
         Dim Node As TreeListView.Node
         Dim Item As String
@@ -39,7 +39,7 @@ Public Class CompetitorsRankFiller
         Dim RanksLocal As CompetitorsRankFiller.RankData
         m_Depth = Depth
         Dim i As Integer
-        For Each Item In Nodes
+        For Each Item In GlobalURLs
 
             Keys = ObjXML.GetAttributes("/Project/GlobalCompetitors/Competitor", "keywords", "url", Item)
             KeywordsString = CType(Keys.Item(0), String)
@@ -88,7 +88,7 @@ StopLoop:
 
 
         Next
-        For Each Item In Nodes2
+        For Each Item In LocalURLs
 
             Keys = ObjXML.GetAttributes("/Project/LocalCompetitors/Competitor", "keywords", "url", Item)
             KeywordsString = CType(Keys.Item(0), String)

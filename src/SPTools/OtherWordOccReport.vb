@@ -58,26 +58,24 @@ Namespace SPTools
                 bBold = objExtractor.GetBoldText(data)
             End If
 
-            Dim objWordCounter As New SEOBase.WordCounter()
-
-            Dim objclsWordsfrmDoumennt As ArrayList = objWordCounter.GetWords(objExtractor.GetBody(data, True, False))
+            Dim objDocumentWords As ArrayList = objCounter.GetWords(objExtractor.GetBody(data, True, False))
 
             'Filtering Words 
-            objclsWordsfrmDoumennt = objWordCounter.Filter(objclsWordsfrmDoumennt)
+            objDocumentWords = objCounter.Filter(objDocumentWords)
 
             ' Words and then phrases are joined with a trailing comma each and split again. A term
             ' therefore must not contain a comma, and the last array element is empty.
-            For Each strCurWord As String In objclsWordsfrmDoumennt
+            For Each strCurWord As String In objDocumentWords
                 strWords = strWords & strCurWord & ","
             Next
 
 
-            objclsWordsfrmDoumennt = objWordCounter.GetPhrases(objExtractor.GetBody(data, True, False))
+            objDocumentWords = objCounter.GetPhrases(objExtractor.GetBody(data, True, False))
 
             'Filtering phrase
-            objclsWordsfrmDoumennt = objWordCounter.Filter(objclsWordsfrmDoumennt)
+            objDocumentWords = objCounter.Filter(objDocumentWords)
 
-            For Each strCurWord As String In objclsWordsfrmDoumennt
+            For Each strCurWord As String In objDocumentWords
                 strWords = strWords & strCurWord & ","
             Next
 

@@ -53,7 +53,7 @@ Namespace SPTools
                 SetProgress()
                 GetCompetition()
             Else
-                m_Current += +1
+                m_Current += 1
                 RaiseEvent Status("Fetching Suggestions", "Fetching Suggestions for """ & m_Keywords(m_Current) & """")
                 RemoveHandler ObjSandbox.KeywordList, AddressOf SandboxKeywords
                 AddHandler ObjSandbox.KeywordList, AddressOf SandboxKeywords
@@ -65,7 +65,7 @@ Namespace SPTools
         ''' Both lists go into m_KeywordList, skipping any string already present by exact
         ''' comparison.
         ''' </summary>
-        Private Sub SandboxKeywords(ByVal KeyList As ArrayList, ByVal KeyList1 As ArrayList)
+        Private Sub SandboxKeywords(ByVal Suggestions As ArrayList, ByVal SimilarSuggestions As ArrayList)
 
             If m_Stop Then
                 RaiseEvent Progress(100)
@@ -76,32 +76,32 @@ Namespace SPTools
             RaiseEvent Status("Fetching Suggestions", "Filtering...")
             ' Remove duplicates
             Dim IsDup As Boolean
-            Dim Key, key1 As String
-            For Each key1 In KeyList
+            Dim Key, Suggestion As String
+            For Each Suggestion In Suggestions
                 IsDup = False
                 For Each Key In m_KeywordList
-                    If Key = key1 Then
+                    If Key = Suggestion Then
                         IsDup = True
                         Exit For
                     End If
                 Next
 
                 If Not IsDup Then
-                    m_KeywordList.Add(key1)
+                    m_KeywordList.Add(Suggestion)
                 End If
             Next
-            For Each key1 In KeyList1
+            For Each Suggestion In SimilarSuggestions
 
                 IsDup = False
                 For Each Key In m_KeywordList
-                    If Key = key1 Then
+                    If Key = Suggestion Then
                         IsDup = True
                         Exit For
                     End If
                 Next
 
                 If Not IsDup Then
-                    m_KeywordList.Add(key1)
+                    m_KeywordList.Add(Suggestion)
                 End If
             Next
 

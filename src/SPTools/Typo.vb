@@ -17,20 +17,16 @@ Namespace SPTools
         Public Function GetTypos(ByVal ObjStr As String) As ArrayList
             Dim TempString As String
             Dim List As ArrayList
-            Dim i As Integer
 
             ' The field is overwritten on every call. It holds the unchanged word that every
             ' position is reset from.
             m_String = CType(ObjStr, Char())
             TempString = New String(m_String)
             List = New ArrayList
-            ' i is decremented once per pass, in step with cnt, so it always equals cnt and names
-            ' the position being replaced.
-            i = m_String.Length - 2
-            For cnt As Integer = m_String.Length - 2 To 2 Step -1
+            For i As Integer = m_String.Length - 2 To 2 Step -1
                 ' Only the character at the current position picks the case. Letters elsewhere in
                 ' the word never affect which variants are made here.
-                Select Case m_String(cnt)
+                Select Case m_String(i)
                     Case "a"c
                         ' Remove followed by Insert at the same index swaps exactly one character
                         ' and keeps the length unchanged.
@@ -254,7 +250,6 @@ Namespace SPTools
                 ' Resetting here makes the next position start from the original word. Without it,
                 ' the next variants would also carry this position's last substitution.
                 TempString = New String(m_String)
-                i -= 1
             Next
             GetTypos = List
         End Function
