@@ -1,8 +1,4 @@
-Imports System.ComponentModel
-Imports System.Xml
-Imports System.IO
 Imports TreeListView
-Imports System.Management
 
 
 Partial Public Class frmMain

@@ -1,12 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-Imports System.Data.OleDb
-Imports System.Data
 Imports System.IO
-Imports System.Management
-Imports System.Text
-Imports System.Diagnostics.FileVersionInfo
 Imports SpiderPuller.SPTools
 
 Partial Public Class frmMain

@@ -1,9 +1,6 @@
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
-#Region " Windows Form Designer generated code "
-
-
 #Region "Activity Enum"
     ''' <summary>
     ''' Values are grouped by tens and unset members count up from the last set one, so KeywordOcc
@@ -33,8 +30,6 @@ Partial Public Class frmMain
         CompetitorRank
         CompetitorBacklinks
     End Enum
-#End Region
-
 #End Region
 
 #Region "Context Menu"

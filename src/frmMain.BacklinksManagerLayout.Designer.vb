@@ -1,13 +1,3 @@
-#Region " Imports "
-
-Imports System
-Imports System.IO
-Imports System.Data.SqlClient
-Imports System.Runtime.InteropServices
-Imports System.Management
-
-#End Region
-
 Partial Public Class frmMain
     Inherits System.Windows.Forms.Form
 
