@@ -44,12 +44,12 @@ Public Class CustomTip
     Private Sub SetToolTipBackColor(ByVal tip As NativeWindow, ByVal c As Color)
         ' Alpha is dropped and ToWin32 packs the color as 0x00BBGGRR, e.g. WhiteSmoke
         ' (245,245,245) gives &HF5F5F5.
-        Dim ColorWin32 As Integer = ColorTranslator.ToWin32(Color.FromArgb([Convert].ToInt32(c.R), [Convert].ToInt32(c.G), [Convert].ToInt32(c.B)))
+        Dim ColorWin32 As Integer = ColorTranslator.ToWin32(Color.FromArgb(c.R, c.G, c.B))
         Win32.SetToolColors(tip.Handle, ToolTipStyle.TTM_SETTIPBKCOLOR, ColorWin32, 0)
     End Sub
 
     Private Sub SetToolTipForeColor(ByVal tip As NativeWindow, ByVal c As Color)
-        Dim ColorWin32 As Integer = ColorTranslator.ToWin32(Color.FromArgb([Convert].ToInt32(c.R), [Convert].ToInt32(c.G), [Convert].ToInt32(c.B)))
+        Dim ColorWin32 As Integer = ColorTranslator.ToWin32(Color.FromArgb(c.R, c.G, c.B))
         Win32.SetToolColors(tip.Handle, ToolTipStyle.TTM_SETTIPTEXTCOLOR, ColorWin32, 0)
     End Sub
 

@@ -36,12 +36,12 @@ Public Class XMLHandler
 
         Dim myAttribute As XmlAttribute
         Dim parent As XmlNode
-        Dim TrParent As XmlNode
+        Dim Target As XmlNode
         For Each parent In matches
             If IDName <> "" Then
                 For Each myAttribute In parent.Attributes
                     If myAttribute.Name = IDName And myAttribute.Value = IDVal Then
-                        TrParent = parent
+                        Target = parent
                         Exit For
                     End If
                 Next
@@ -49,11 +49,11 @@ Public Class XMLHandler
         Next
         ' After the loop, parent still holds the last element visited, which is why "add to the
         ' newest element" works for the callers.
-        If TrParent Is Nothing Then TrParent = parent
+        If Target Is Nothing Then Target = parent
 
         myAttribute = m_XMLDoc.CreateAttribute(AttributeName)
         myAttribute.Value = AttributeValue
-        TrParent.Attributes.Append(myAttribute)
+        Target.Attributes.Append(myAttribute)
     End Sub
 
     ''' <summary>
@@ -125,8 +125,8 @@ Public Class XMLHandler
     ''' </summary>
     Public Function GetAttributes(ByVal NodePath As String, ByVal Attribute As String, Optional ByVal IDName As String = "", Optional ByVal IDVal As String = "") As Collections.ArrayList
         Dim rets As New Collections.ArrayList
-        Dim url As Xml.XPath.XPathNavigator = m_XMLDoc.CreateNavigator
-        Dim n As Xml.XPath.XPathNodeIterator = url.Select(NodePath)
+        Dim Navigator As Xml.XPath.XPathNavigator = m_XMLDoc.CreateNavigator
+        Dim n As Xml.XPath.XPathNodeIterator = Navigator.Select(NodePath)
 
         While n.MoveNext
             If IDName = "" Then
@@ -142,8 +142,8 @@ Public Class XMLHandler
 
     Public Function GetValues(ByVal NodePath As String) As Collections.ArrayList
         Dim rets As New Collections.ArrayList
-        Dim url As Xml.XPath.XPathNavigator = m_XMLDoc.CreateNavigator
-        Dim n As Xml.XPath.XPathNodeIterator = url.Select(NodePath)
+        Dim Navigator As Xml.XPath.XPathNavigator = m_XMLDoc.CreateNavigator
+        Dim n As Xml.XPath.XPathNodeIterator = Navigator.Select(NodePath)
 
         While n.MoveNext
             rets.Add(n.Current.Value)

@@ -605,18 +605,18 @@ Public Class frmNew
     ''' by exact URL text.
     ''' </summary>
     Private Sub SelectExisting()
-        Dim AuditIDList As ArrayList
-        Dim Compet As XMLHandler = New XMLHandler
+        Dim CompetitorURLs As ArrayList
+        Dim ProjectXML As XMLHandler = New XMLHandler
         Dim oExtract As New SEOBase.Extractor
         Dim ProjectDir As String = oExtract.GetDomain(txtURL.Text, True, True)
 
-        With Compet
+        With ProjectXML
             .LoadDoc(Application.StartupPath & "\SEOProjects\" & ProjectDir & "\" & ProjectDir & ".xml")
-            AuditIDList = .GetAttributes("/Project/GlobalCompetitors/Competitor", "url", "", "")
-            Dim AuditID As String
-            For Each AuditID In AuditIDList
+            CompetitorURLs = .GetAttributes("/Project/GlobalCompetitors/Competitor", "url", "", "")
+            Dim CompetitorURL As String
+            For Each CompetitorURL In CompetitorURLs
                 For Each Competitor As Windows.Forms.ListViewItem In Me.lstGlobalCompetitors.Items
-                    If Competitor.Text = AuditID Then
+                    If Competitor.Text = CompetitorURL Then
                         Competitor.Checked = True
                     End If
                 Next
