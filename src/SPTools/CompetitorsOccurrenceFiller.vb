@@ -161,15 +161,15 @@ Namespace SPTools
                         Node = lstTarget.Nodes.Add(arrKeywords(i))
                         Node.Expand()
                         ChildNode = Node.Nodes.Add(URL)
-                        Dim nodeData1 As OccurrenceData
-                        nodeData1.Node = ChildNode
-                        nodeData1.Keyword = arrKeywords(i)
-                        m_NodesList.Add(nodeData1)
+                        Dim OwnData As OccurrenceData
+                        OwnData.Node = ChildNode
+                        OwnData.Keyword = arrKeywords(i)
+                        m_NodesList.Add(OwnData)
                         ChildNode = Node.Nodes.Add(CStr(Key))
-                        Dim nodeData2 As OccurrenceData
-                        nodeData2.Node = ChildNode
-                        nodeData2.Keyword = arrKeywords(i)
-                        m_NodesList.Add(nodeData2)
+                        Dim CompetitorData As OccurrenceData
+                        CompetitorData.Node = ChildNode
+                        CompetitorData.Keyword = arrKeywords(i)
+                        m_NodesList.Add(CompetitorData)
                     End If
                 Next
             Next
@@ -192,23 +192,23 @@ Namespace SPTools
                     Next
                     If NodeFound Then
                         ChildNode = Node.Nodes.Add(CStr(Key))
-                        Dim nodeData3 As OccurrenceData
-                        nodeData3.Node = ChildNode
-                        nodeData3.Keyword = arrKeywords(i)
-                        m_NodesList.Add(nodeData3)
+                        Dim nodeData As OccurrenceData
+                        nodeData.Node = ChildNode
+                        nodeData.Keyword = arrKeywords(i)
+                        m_NodesList.Add(nodeData)
                     Else
                         Node = lstTarget.Nodes.Add(arrKeywords(i))
                         Node.Expand()
                         ChildNode = Node.Nodes.Add(URL)
-                        Dim nodeData4 As OccurrenceData
-                        nodeData4.Node = ChildNode
-                        nodeData4.Keyword = arrKeywords(i)
-                        m_NodesList.Add(nodeData4)
+                        Dim OwnData As OccurrenceData
+                        OwnData.Node = ChildNode
+                        OwnData.Keyword = arrKeywords(i)
+                        m_NodesList.Add(OwnData)
                         ChildNode = Node.Nodes.Add(CStr(Key))
-                        Dim nodeData5 As OccurrenceData
-                        nodeData5.Node = ChildNode
-                        nodeData5.Keyword = arrKeywords(i)
-                        m_NodesList.Add(nodeData5)
+                        Dim CompetitorData As OccurrenceData
+                        CompetitorData.Node = ChildNode
+                        CompetitorData.Keyword = arrKeywords(i)
+                        m_NodesList.Add(CompetitorData)
                     End If
                 Next
             Next

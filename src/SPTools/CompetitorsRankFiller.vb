@@ -74,15 +74,15 @@ StopLoop:
                     Node = lstTarget.Nodes.Add(Keywords(i))
                     Node.Expand()
                     ObjNode = Node.Nodes.Add(URL)
-                    Dim Ranks2 As New CompetitorsRankFiller.RankData
-                    Ranks2.Node = ObjNode
-                    Ranks2.Keyword = Keywords(i)
-                    m_NodesList.Add(Ranks2)
+                    Dim OwnRanks As New CompetitorsRankFiller.RankData
+                    OwnRanks.Node = ObjNode
+                    OwnRanks.Keyword = Keywords(i)
+                    m_NodesList.Add(OwnRanks)
                     ObjNode = Node.Nodes.Add(Ex.GetDomain(Item, False, False))
-                    Dim RanksLocal2 As New CompetitorsRankFiller.RankData
-                    RanksLocal2.Node = ObjNode
-                    RanksLocal2.Keyword = Keywords(i)
-                    m_NodesList.Add(RanksLocal2)
+                    Dim CompetitorRanks As New CompetitorsRankFiller.RankData
+                    CompetitorRanks.Node = ObjNode
+                    CompetitorRanks.Keyword = Keywords(i)
+                    m_NodesList.Add(CompetitorRanks)
                 End If
             Next
 
@@ -117,15 +117,15 @@ StopLoop2:
                     Node = lstTarget.Nodes.Add(Keywords(i))
                     Node.Expand()
                     ObjNode = Node.Nodes.Add(URL)
-                    Dim Ranks3 As New CompetitorsRankFiller.RankData
-                    Ranks3.Node = ObjNode
-                    Ranks3.Keyword = Keywords(i)
-                    m_NodesList.Add(Ranks3)
+                    Dim OwnRanks As New CompetitorsRankFiller.RankData
+                    OwnRanks.Node = ObjNode
+                    OwnRanks.Keyword = Keywords(i)
+                    m_NodesList.Add(OwnRanks)
                     ObjNode = Node.Nodes.Add(Ex.GetDomain(Item, False, False))
-                    Dim RanksLocal3 As New CompetitorsRankFiller.RankData
-                    RanksLocal3.Node = ObjNode
-                    RanksLocal3.Keyword = Keywords(i)
-                    m_NodesList.Add(RanksLocal3)
+                    Dim CompetitorRanks As New CompetitorsRankFiller.RankData
+                    CompetitorRanks.Node = ObjNode
+                    CompetitorRanks.Keyword = Keywords(i)
+                    m_NodesList.Add(CompetitorRanks)
                 End If
             Next
         Next

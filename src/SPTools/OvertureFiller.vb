@@ -57,10 +57,10 @@ Namespace SPTools
             End If
         End Sub
 
-        Private Sub OvertureKeywords(ByVal Keyword As String, ByVal KeyList As ArrayList)
+        Private Sub OvertureKeywords(ByVal Keyword As String, ByVal SuggestionList As ArrayList)
             RaiseEvent Status("Fetching Suggestions", "Received Suggestions for """ & Keyword & """")
             ' Remove duplicates
-            For Each suggestion As OvertureKeyword In KeyList
+            For Each suggestion As OvertureKeyword In SuggestionList
                 Dim IsDup As Boolean = False
                 For Each key As OvertureKeyword In m_KeywordList
                     If key.Keyword = suggestion.Keyword Then

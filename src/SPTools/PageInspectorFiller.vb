@@ -91,7 +91,7 @@ Public Class PageInspectorFiller
         m_WordCount &= " Words Found"
         ' The ratio is rounded to two decimals before scaling, so it shows whole percent: 1234 of
         ' 5000 characters gives 0.2468, then 0.25, then 25%.
-        m_CodetoText = "Data is " & CStr((Math.Round(CDbl(strTextData.Length / Data.Length), 2) * 100)) & "% of Total Code"
+        m_CodetoText = "Data is " & CStr((Math.Round(strTextData.Length / Data.Length, 2) * 100)) & "% of Total Code"
         RaiseEvent Status("Done", "")
     End Sub
     Private Sub StatusArrived(ByVal Msg As String)
