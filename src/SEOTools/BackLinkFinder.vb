@@ -219,42 +219,38 @@ Public Class GoogleBackLinkFinder
                 Exit Sub
             End If
 
-            If Count > m_Start Then
+            If m_BackLinks.Count < m_LinkCount Then
 
-                If m_BackLinks.Count < m_LinkCount Then
+                Dim LastIndex As Integer
 
-                    Dim LastIndex As Integer
-
-                    ' Takes items from this page until LinkCount are collected in all. For example,
-                    ' with LinkCount 5 and a 10-item page, only items 0 to 4 are added.
-                    If LinkList.Count > m_LinkCount - m_BackLinks.Count Then
-                        LastIndex = m_LinkCount - m_BackLinks.Count - 1
-                    Else
-                        LastIndex = LinkList.Count - 1
-                    End If
-
-                    For i As Integer = 0 To LastIndex
-
-                        m_BackLinks.Add(LinkList.Item(i))
-
-                    Next
-
-                End If
-
-                ' Paging goes on in steps of 10 only while the engine reports more than 10 hits,
-                ' more than the current offset, and fewer than LinkCount links are collected. Each
-                ' step starts a new query with its own Results handler.
-                If Count > 10 And Count > m_Start And m_BackLinks.Count < m_LinkCount Then
-                    m_Start += 10
-                    ' Share of the target collected. For example, 4 of 5 gives 80, which becomes
-                    ' 40 in deep search.
-                    RaiseEvent Progress(Math.Round(m_BackLinks.Count / m_LinkCount * 100, 2))
-                    GetBackLinks(m_URL, m_LinkCount)
+                ' Takes items from this page until LinkCount are collected in all. For example,
+                ' with LinkCount 5 and a 10-item page, only items 0 to 4 are added.
+                If LinkList.Count > m_LinkCount - m_BackLinks.Count Then
+                    LastIndex = m_LinkCount - m_BackLinks.Count - 1
                 Else
-                    RaiseEvent Progress(100)
-                    RaiseEvent BackLinks(m_URL, m_BackLinks, Count)
+                    LastIndex = LinkList.Count - 1
                 End If
 
+                For i As Integer = 0 To LastIndex
+
+                    m_BackLinks.Add(LinkList.Item(i))
+
+                Next
+
+            End If
+
+            ' Paging goes on in steps of 10 only while the engine reports more than 10 hits and
+            ' fewer than LinkCount links are collected. Each step starts a new query with its own
+            ' Results handler.
+            If Count > 10 And m_BackLinks.Count < m_LinkCount Then
+                m_Start += 10
+                ' Share of the target collected. For example, 4 of 5 gives 80, which becomes
+                ' 40 in deep search.
+                RaiseEvent Progress(Math.Round(m_BackLinks.Count / m_LinkCount * 100, 2))
+                GetBackLinks(m_URL, m_LinkCount)
+            Else
+                RaiseEvent Progress(100)
+                RaiseEvent BackLinks(m_URL, m_BackLinks, Count)
             End If
 
         End Sub
@@ -458,35 +454,31 @@ Public Class YahooBackLinkFinder
                 Exit Sub
             End If
 
-            If Count > m_Start Then
+            If m_BackLinks.Count < m_LinkCount Then
 
-                If m_BackLinks.Count < m_LinkCount Then
+                Dim LastIndex As Integer
 
-                    Dim LastIndex As Integer
-
-                    If LinkList.Count > m_LinkCount - m_BackLinks.Count Then
-                        LastIndex = m_LinkCount - m_BackLinks.Count - 1
-                    Else
-                        LastIndex = LinkList.Count - 1
-                    End If
-
-                    For i As Integer = 0 To LastIndex
-
-                        m_BackLinks.Add(LinkList.Item(i))
-
-                    Next
-
-                End If
-
-                If Count > 10 And Count > m_Start And m_BackLinks.Count < m_LinkCount Then
-                    m_Start += 10
-                    RaiseEvent Progress(Math.Round(m_BackLinks.Count / m_LinkCount * 100, 2))
-                    GetBackLinks(m_URL, m_LinkCount)
+                If LinkList.Count > m_LinkCount - m_BackLinks.Count Then
+                    LastIndex = m_LinkCount - m_BackLinks.Count - 1
                 Else
-                    RaiseEvent Progress(100)
-                    RaiseEvent BackLinks(m_URL, m_BackLinks, Count)
+                    LastIndex = LinkList.Count - 1
                 End If
 
+                For i As Integer = 0 To LastIndex
+
+                    m_BackLinks.Add(LinkList.Item(i))
+
+                Next
+
+            End If
+
+            If Count > 10 And m_BackLinks.Count < m_LinkCount Then
+                m_Start += 10
+                RaiseEvent Progress(Math.Round(m_BackLinks.Count / m_LinkCount * 100, 2))
+                GetBackLinks(m_URL, m_LinkCount)
+            Else
+                RaiseEvent Progress(100)
+                RaiseEvent BackLinks(m_URL, m_BackLinks, Count)
             End If
 
         End Sub

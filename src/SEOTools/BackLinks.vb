@@ -175,7 +175,7 @@ Namespace SEOTools
                     End If
                     ' Fetches the next page while more results exist and fewer than m_LinkCount
                     ' have been collected. For example, 10 of 25 collected reports 40 percent.
-                    If Count > 10 And Count > m_Start And m_BackLinks.Count < m_LinkCount Then
+                    If Count > 10 And m_BackLinks.Count < m_LinkCount Then
                         m_Start += 10
                         RaiseEvent Progress(Math.Round((m_BackLinks.Count / m_LinkCount) * 100, 2))
                         GetBackLinks(m_URL, m_LinkCount)
