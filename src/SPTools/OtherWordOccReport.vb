@@ -58,7 +58,9 @@ Namespace SPTools
                 bBold = objExtractor.GetBoldText(data)
             End If
 
-            Dim objDocumentWords As ArrayList = objCounter.GetWords(objExtractor.GetBody(data, True, False))
+            ' Words and phrases come from the same text, the body without ALT text.
+            Dim sText As String = objExtractor.GetBody(data, True, False)
+            Dim objDocumentWords As ArrayList = objCounter.GetWords(sText)
 
             'Filtering Words 
             objDocumentWords = objCounter.Filter(objDocumentWords)
@@ -70,7 +72,7 @@ Namespace SPTools
             Next
 
 
-            objDocumentWords = objCounter.GetPhrases(objExtractor.GetBody(data, True, False))
+            objDocumentWords = objCounter.GetPhrases(sText)
 
             'Filtering phrase
             objDocumentWords = objCounter.Filter(objDocumentWords)
