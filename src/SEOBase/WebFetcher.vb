@@ -3,8 +3,9 @@ Option Explicit On
 Imports System.Threading
 Namespace SEOBase
 ''' <summary>
-''' Downloads one URL: called from a window, in that window's message loop, otherwise on a
-''' background thread, where the Status, DataArrival and ErrorMessage events are raised too.
+''' Downloads one URL on a background thread. The Status, DataArrival and ErrorMessage events from
+''' the download are raised back in the thread that called Fetch when it has a message loop (a
+''' window's), otherwise on the download's thread.
 ''' </summary>
 Public Class WebFetcher
     Public Event DataArrival(ByVal Data As String)
@@ -26,16 +27,14 @@ Public Class WebFetcher
             m_URL = "http://" & m_URL
         End If
         RaiseEvent Status("Connecting to " & URL)
-        ' Called from a window, the download runs later in its message loop, so the handlers that
-        ' fill the window's lists run on the window's thread.
-        If SynchronizationContext.Current IsNot Nothing Then
-            SynchronizationContext.Current.Post(Sub(State) Start(), Nothing)
-            Exit Sub
-        End If
-        ObjThread = New Thread(AddressOf Start)
+        ' Called from a window, the handlers that fill its lists run on its thread, and the window
+        ' goes on painting and taking clicks (a Stop among them) while the download runs.
+        Dim Caller As SynchronizationContext = SynchronizationContext.Current
+        ObjThread = New Thread(Sub() Start(Caller))
         ' Background, so an unfinished download does not keep the process alive on exit.
         ObjThread.IsBackground = True
-        ' The Catch block writes to the Clipboard, which needs an STA thread.
+        ' Without a window Arrive runs here, and a failure is written to the Clipboard, which needs
+        ' an STA thread.
         ObjThread.SetApartmentState(ApartmentState.STA)
         ObjThread.Start()
 
@@ -52,7 +51,9 @@ Public Class WebFetcher
         Loop
     End Sub
 
-    Private Sub Start()
+    Private Sub Start(ByVal Caller As SynchronizationContext)
+        Dim Response As String = Nothing
+        Dim Failure As Exception = Nothing
 
         Try
 
@@ -60,7 +61,6 @@ Public Class WebFetcher
 
             Dim ResStream As IO.StreamReader
             Dim ObjHTTPRes As Net.HttpWebResponse
-            Dim Response As String
 
             ' A proxy is used when either the server or the port is set. Local addresses bypass
             ' it.
@@ -87,28 +87,41 @@ Public Class WebFetcher
             ResStream.Close()
             ObjHTTPReq.Abort()
             ObjHTTPRes.Close()
-            RaiseEvent Status("Download Complete")
-            RaiseEvent DataArrival(Response)
 
         Catch ex As Exception
-            Clipboard.SetDataObject(ex.Message)
+            Failure = ex
+        End Try
+        If Caller Is Nothing Then
+            Arrive(Response, Failure)
+        Else
+            Caller.Post(Sub(State) Arrive(Response, Failure), Nothing)
+        End If
+
+    End Sub
+
+    Private Sub Arrive(ByVal Response As String, ByVal Failure As Exception)
+        If Failure Is Nothing Then
+            RaiseEvent Status("Download Complete")
+            RaiseEvent DataArrival(Response)
+        Else
+            Clipboard.SetDataObject(Failure.Message)
             ' Cases match the exact message text, and any other text falls to Case Else. Every
             ' case but the first raises DataArrival with an empty string after the error. The
             ' first raises no event.
-            Select Case ex.Message
+            Select Case Failure.Message
                 Case "The underlying connection was closed: Unable to connect to the remote server."
                     MsgBox("Connection Unavailable", MsgBoxStyle.Critical)
                 Case "The remote server returned an error: (404) Not Found."
                     RaiseEvent ErrorMessage(m_URL & " does not exist")
                     RaiseEvent DataArrival("")
                 Case Else
-                    RaiseEvent ErrorMessage(ex.Message)
+                    RaiseEvent ErrorMessage(Failure.Message)
                     RaiseEvent DataArrival("")
 
             End Select
 
 
-        End Try
+        End If
 
     End Sub
 

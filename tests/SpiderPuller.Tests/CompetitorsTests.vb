@@ -46,6 +46,27 @@ Public Class CompetitorsTests
     End Sub
 
     <Fact>
+    Public Sub RankComparisonStoppedFromItsStatusDialogKeepsItsRanksAndStartsNoMore()
+        Ui.Run(Sub()
+                   Dim Main As frmMain = OpenExample()
+                   Main.mnuToolsCompetitorsManagerRank.PerformClick()
+                   Dim Entries = Function() Main.lstRankComparison.Nodes.Cast(Of TreeListView.Node).SelectMany(Function(n) n.Nodes.Cast(Of TreeListView.Node)).ToArray()
+                   Dim Started = Function() Entries().Count(Function(c) c.Items.Count > 0)
+                   Dim Status As frmStatus = Nothing
+                   ' The dialog's timer ticks only while the window's thread is free during the downloads.
+                   StopWhen(Function() Entries().Any(Function(c) c.Items.Cast(Of TreeListView.Item).Any(Function(i) i.Text <> "")), Sub(s) Status = s)
+                   Main.cmdCompareRank.PerformClick()
+                   Dim AtStop As Integer = Started()
+                   Dim Later As Date = Now.AddSeconds(3)
+                   Ui.Await(Function() Now > Later)
+                   Assert.NotNull(Status)
+                   Assert.False(Status.Visible)
+                   Assert.Equal(AtStop, Started())
+                   Assert.InRange(AtStop, 1, Entries().Length - 1)
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ComparisonsOfAProjectWithoutCompetitorsEndOnStop()
         Ui.Run(Sub()
                    Dim Main As frmMain = OpenMain()
